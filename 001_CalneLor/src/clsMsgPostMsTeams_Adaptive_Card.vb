@@ -19,6 +19,18 @@ Public Class AcAttachment
 
 End Class
 
+Public Class AcFact
+    Public Property title As String
+    Public Property value As String
+End Class
+
+Public Class AcAction
+    Public Property type As String
+    Public Property title As String
+    Public Property url As String
+    Public Property card As AcCard
+End Class
+
 Public Class AcContent
     Public Property type As String
     Public Property version As String

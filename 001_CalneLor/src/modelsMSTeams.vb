@@ -23,6 +23,17 @@ Public Class Section
 End Class
 
 
+Public Class Fact
+    Public Property name As String
+    Public Property value As String
+End Class
+
+Public Class Action
+    Public Property name As String
+    Public Property type As String
+    Public Property targets As New List(Of Target)
+End Class
+
 Public Class Target
     Public Property os As String
     Public Property uri As String

@@ -10,9 +10,9 @@ Public Class VppWrapper
     ''' checks.
     ''' </summary>
     Public Enum TableName
-        Journal = &H31
-        JournalInNet = &H211
-        EventJournal = &H441
+        tblJournal = &H31
+        tblJournalInNet = &H211
+        tblEventJournal = &H441
     End Enum
 
     Public Enum LanguageName

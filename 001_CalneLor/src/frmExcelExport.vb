@@ -1,0 +1,6 @@
+' PLACEHOLDER, replaced by the Excel export dialog
+Public Class frmExcelExport
+    Inherits Form
+    Public Sub New(ByVal grid As DataGridView)
+    End Sub
+End Class
