@@ -259,7 +259,7 @@ Public Class JournalData
     End Function
 
     ''' <summary>
-    ''' Returns one total per header block, summing Amount minus Change over Receipt, Invoice and
+    ''' Returns one total per header block, summing Payment minus Change over Receipt, Invoice and
     ''' Split rows. Example: Header Index values 1, 1, 2 give two entries. An empty table gives a
     ''' single 0.
     ''' </summary>
@@ -296,7 +296,7 @@ Public Class JournalData
                     If .Rows(idx)("Receipt info") Is DBNull.Value Then Continue For
                     If .Rows(idx)("Receipt info") <> "Receipt" And .Rows(idx)("Receipt info") <> "Invoice" And .Rows(idx)("Receipt info") <> "Split" Then Continue For
 
-                    If TypeOf .Rows(idx)("Amount") Is DBNull Then Umsatz = 0 Else Umsatz = CDec(.Rows(idx)("Amount"))
+                    If TypeOf .Rows(idx)("Payment") Is DBNull Then Umsatz = 0 Else Umsatz = CDec(.Rows(idx)("Payment"))
                     If TypeOf .Rows(idx)("Change") Is DBNull Then Wechsel = 0 Else Wechsel = CDec(.Rows(idx)("Change"))
                     Betrag += Umsatz - Wechsel
 

@@ -1,10 +1,11 @@
 ''' <summary>
-''' Plain data holder with public fields. Numbers default to 0 and value to Nothing until set.
+''' Plain data holder; properties, so a grid bound to a list of rows shows them. Numbers default to
+''' 0 and value to Nothing until set.
 ''' </summary>
 Public Class RawJournalRow
-    Public idx As Integer
+    Public Property idx As Integer
 
-    Public rec_no As Integer
-    Public field_no As Integer
-    Public value As String
+    Public Property rec_no As Integer
+    Public Property field_no As Integer
+    Public Property value As String
 End Class

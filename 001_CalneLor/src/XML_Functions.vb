@@ -209,8 +209,7 @@ Public Class XML_Functions
             Dim xmlDoc As XDocument = XDocument.Load(FileName)
             For Each a As XElement In xmlDoc.Elements()                                         '1. Ebene
                 For Each b As XElement In a.Elements()                                          '2. Ebene
-                    For Each c As XElement In b.Elements()                                      '3. Ebene
-                        For Each d As XElement In c.Elements()                                  '4. Ebene
+                        For Each d As XElement In b.Elements()                                  '3. Ebene
 
                             Dim p As New ColumnProperties
                             Dim strValues As String
@@ -242,7 +241,6 @@ Public Class XML_Functions
                             Properties.Add(p)
 
                         Next
-                    Next
                 Next
             Next
             Return Properties
