@@ -23,9 +23,9 @@ Public Class frmReport
             DataGridView1.AutoResizeColumns()
         End If
         ' frmReport_Shown will be called after showing frmReport
-        If My.Settings.frmOptionsAutoMarkInColor Then
-            ' PerformClick runs the same path as the toolbar button. Shown fires after the grid
-            ' has been filled.
+        If My.Settings.frmOptionsAutoMarkInColor And ToolStripButtonColorGrid.Enabled Then
+            ' PerformClick runs the same path as the toolbar button, so only while it is enabled
+            ' (Mono's PerformClick does not check). Shown fires after the grid has been filled.
             ToolStripButtonColorGrid.PerformClick()
         End If
     End Sub
