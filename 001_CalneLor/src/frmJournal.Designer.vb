@@ -85,7 +85,6 @@ Partial Class frmJournal
         'MenuEditSource
         '
         Me.MenuEditSource.Name = "MenuEditSource"
-        Me.MenuEditSource.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
         Me.MenuEditSource.Size = New System.Drawing.Size(282, 22)
         Me.MenuEditSource.Text = "Edit Source Text..."
         '

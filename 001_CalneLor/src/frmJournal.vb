@@ -36,7 +36,7 @@ Public Class frmJournal
         ' As in frmReport, the own menu is shown only outside frmMain, into whose menu it merges.
         MenuStrip1.Visible = (MdiParent Is Nothing)
         GUI_Tools.EnableDoubleBuffered(DataGridView1)
-        If My.Settings.frmOptionsOpenCldWinMax Then WindowState = FormWindowState.Maximized
+        If My.Settings.frmOptionsOpenCldWinMax And MdiParent IsNot Nothing Then WindowState = FormWindowState.Maximized
         If DataGridView1.ColumnCount = 0 Then Exit Sub
         With DataGridView1
             ' The option lists are indexed by column; a list with fewer than two entries is unset,
