@@ -99,7 +99,7 @@ Public Class frmMain
     End Sub
 
 
-    Private Sub frmMain_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmMain_FormClosed(sender As Object, e As EventArgs) Handles Me.FormClosing
 
         Dim myAnalytics As New analytics
 
@@ -402,6 +402,7 @@ Public Class frmMain
             Me.WindowState = FormWindowState.Normal
             ' -1 means no stored position. Width and Height are always applied.
             If My.Settings.frmMainLeft <> -1 Then
+                Me.StartPosition = FormStartPosition.Manual
                 Me.Left = My.Settings.frmMainLeft
             End If
             If My.Settings.frmMainTop <> -1 Then
