@@ -97,7 +97,7 @@ Public Class frmColors
     Sub LoadDefaultColors()
         With DataGridView1
             .Rows.Clear()
-            For iX As Integer = 0 To 18
+            For iX As Integer = 0 To 19
                 .Rows.Add(New Object() {""})
             Next
             .Rows(0).Cells(0).Value = "+++ H E A D E R +++"
