@@ -1,0 +1,256 @@
+Imports CalneLor
+
+''' <summary>
+''' The journal window as frmMain opens it after the licence check: New frmJournal,
+''' ImportJnlFile, Show. journal.txt holds a header, two invoices and report lines;
+''' journal_error.txt a receipt head without its receipt type.
+''' </summary>
+Public Class JournalWindowTests
+
+    Private Shared ReadOnly Dir As String = AppDomain.CurrentDomain.BaseDirectory
+    Private Shared ReadOnly Journal As String = Path.Combine(Dir, "journal.txt")
+    Private Const MessageBox As String = "MessageBoxForm"
+
+    Shared Sub New()
+        ' The program reads Data\ and SQLiteDB\ beside the running exe, here the test host.
+        Dim data As String = Path.Combine(Application.StartupPath, "Data")
+        Directory.CreateDirectory(data)
+        Directory.CreateDirectory(Path.Combine(Application.StartupPath, "SQLiteDB"))
+        For Each file In Directory.GetFiles(Path.Combine(Dir, "Data"))
+            IO.File.Copy(file, Path.Combine(data, Path.GetFileName(file)), True)
+        Next
+        ' The tables that frmMain exports from the programming module, here empty.
+        For Each name In {"EcrInfoTables", "EcrInfoReports", "EcrInfoProgramming", "EcrInfoGeneralError", "EcrInfoRegistrationError", "EcrInfoKeyFunctions"}
+            Dim file As String = Path.Combine(data, name & ".xml")
+            If Not IO.File.Exists(file) Then Call New XML_Functions().SaveXmlFile(file, New DataTable(name))
+        Next
+    End Sub
+
+    Private Shared Function Open(fileName As String) As frmJournal
+        ' A normal window, because an MDI child of the hidden frmMain is never shown.
+        Dim frm As New frmJournal
+        frm.Tag = "Main"
+        frm.ImportJnlFile(fileName)
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    ''' <summary>
+    ''' Runs the action and closes the first visible form of type T (of that type name, such as
+    ''' Mono's MessageBoxForm) that it opens modally.
+    ''' </summary>
+    Private Shared Function Dialog(Of T As Form)(action As System.Action, Optional typeName As String = Nothing) As T
+        Dim found As T = Nothing
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   found = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible And (typeName Is Nothing OrElse f.GetType.Name = typeName))
+                                   If found IsNot Nothing Then
+                                       timer.Stop()
+                                       found.Close()
+                                   End If
+                               End Sub
+        timer.Start()
+        action()
+        Application.DoEvents()
+        timer.Dispose()
+        Return found
+    End Function
+
+    Private Shared Function LastReport() As frmReport
+        Return CalneLor.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmReport).Last()
+    End Function
+
+    <Fact>
+    Public Sub ImportShowsTheRowsColouredByReceiptInfo()
+        CalneLor.My.MySettings.Default.frmOptionsDefaultCellStyleFormat = "dd.MM.yy HH:mm"
+        Dim frm = Open(Journal)
+
+        Assert.Equal(Journal, frm.Text)
+        Assert.StartsWith("Rows: 3 ", frm.ToolStripStatusLabel1.Text)
+        Dim rows = frm.DataGridView1.Rows
+        Assert.Equal({"+++ H E A D E R +++", "Invoice", "Invoice"}, rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Receipt info").Value.ToString))
+        Assert.Equal(Drawing.Color.PeachPuff.ToArgb, rows(0).DefaultCellStyle.BackColor.ToArgb)
+        Assert.Equal(Drawing.Color.Gainsboro.ToArgb, rows(1).DefaultCellStyle.BackColor.ToArgb)
+        Assert.Equal("dd.MM.yy HH:mm", frm.DataGridView1.Columns("Start").DefaultCellStyle.Format)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyFileOpensWithColumnsAndNoRows()
+        Dim frm = Open(Path.GetTempFileName())
+
+        Assert.Equal(35, frm.DataGridView1.ColumnCount)
+        Assert.Equal(0, frm.DataGridView1.RowCount)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AFileThatCannotBeReadShowsTheMessage()
+        Dim frm As New frmJournal
+        Dim box = Dialog(Of Form)(Sub() frm.ImportJnlFile(Path.Combine(Dir, "missing.txt")), MessageBox)
+
+        Assert.NotNull(box)
+        Assert.Equal(0, frm.DataGridView1.ColumnCount)
+    End Sub
+
+    <Fact>
+    Public Sub DetailsShowTheFieldsAndSourceOfTheSelectedTransaction()
+        Dim frm = Open(Journal)
+        frm.DataGridView1.CurrentCell = frm.DataGridView1.Rows(1).Cells(0)
+
+        Dim details = Dialog(Of frmShowJournalDetails)(Sub() frm.MenuDetails.PerformClick())
+
+        Dim fields = CType(details.DataGridViewDetails.DataSource, DataTable)
+        Assert.Contains(fields.Rows.Cast(Of DataRow), Function(r) r("Field").ToString = "Bontyp: Invoice")
+        Assert.Equal(fields.Rows.Count, CType(details.DataGridViewDetailsRaw.DataSource, DataTable).Rows.Count)
+        Assert.StartsWith("10,1,61001,", details.RichTextBox1.Text)
+        Assert.EndsWith("11006,NR:3", details.RichTextBox1.Text.TrimEnd())
+        Assert.Equal(Journal, details.FileName)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SourceTextShowsTheLinesOfTheSelectedRows()
+        Dim frm = Open(Journal)
+        frm.DataGridView1.ClearSelection()
+        frm.DataGridView1.Rows(2).Selected = True
+        frm.DataGridView1.Rows(0).Selected = True
+
+        Dim text = Dialog(Of frmShowTextInfos)(Sub() frm.MenuSourceText.PerformClick())
+
+        Dim lines = File.ReadAllLines(Journal)
+        Assert.Equal(lines(0) & vbLf & String.Join(vbLf, lines.Skip(8).Take(5)) & vbLf, text.RichTextBox1.Text.Replace(vbCr, ""))
+        Assert.Equal("1", text.LineStartNo)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AdvancedFilterFiltersTheGridAndResetShowsAllRows()
+        Dim frm = Open(Journal)
+        frm.MenuFilter.PerformClick()
+        Dim filter = Application.OpenForms.OfType(Of frmFilter).Last()
+        Assert.Contains("Receipt info", filter.ViewCols)
+
+        filter.RichTextBox1.Text = "[Receipt number] = '2'"
+        filter.MenuBtnFilter.PerformClick()
+        Assert.Equal(1, frm.DataGridView1.RowCount)
+        Assert.StartsWith("Rows: 1 ", frm.ToolStripStatusLabel1.Text)
+
+        filter.RichTextBox1.Text = "[Receipt number] ="
+        Assert.NotNull(Dialog(Of Form)(Sub() filter.MenuBtnFilter.PerformClick(), MessageBox))
+        Assert.Equal(1, frm.DataGridView1.RowCount)
+
+        filter.MenuBtnReset.PerformClick()
+        Assert.Equal(3, frm.DataGridView1.RowCount)
+        filter.Close()
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AnImportWithErrorsOpensTheErrorLog()
+        Dim frm As frmJournal = Nothing
+        Dim log = Dialog(Of frmShowErrorLog)(Sub() frm = Open(Path.Combine(Dir, "journal_error.txt")))
+
+        Assert.Contains("Head of receipt/invoice - Missing Receipt type!", log.rTxtErrors.Text)
+        Assert.Equal("7.20.1", log.VposVersion)
+        Assert.EndsWith("journal_error.txt", log.FileName)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AmountsReportHoldsTheJournalTotalBesideTheReports()
+        Dim frm = Open(Journal)
+        frm.MenuAmounts.PerformClick()
+
+        Dim report = LastReport()
+        Dim amounts = CType(report.DataGridView1.DataSource, DataTable)
+        Assert.Equal("Amounts", report.Text)
+        Assert.Equal(Journal, report.SoureceTextFileName)
+        ' 10.00 paid less 5.00 change, plus 3.00 paid.
+        Assert.Equal(8D, CDec(amounts.Rows(0)("Journal")))
+        Assert.Equal(8D, CDec(amounts.Rows(0)("Transactions")))
+        report.Close()
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PluComparisonSetsReportAndJournalCountsSideBySide()
+        Dim frm = Open(Journal)
+        frm.MenuPluComparison.PerformClick()
+
+        Dim report = LastReport()
+        Dim table = CType(report.DataGridView1.DataSource, DataTable)
+        Assert.Equal("Plu comparison", report.Text)
+        Assert.Equal({"101|2|2", "102|1|1"}, table.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+        report.Close()
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RawJournalDataShowsOneRowPerField()
+        Dim frm = Open(Journal)
+        frm.MenuRawData.PerformClick()
+        Application.DoEvents()
+
+        Dim report = LastReport()
+        Assert.Equal("Raw Journal Data", report.Text)
+        Assert.Equal({"idx", "rec_no", "field_no", "value"}, report.DataGridView1.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.Name))
+        Assert.Equal("101", report.DataGridView1.Rows(6).Cells("value").Value)
+        report.Close()
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ASavedViewLoadsBackEveryColumn()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "i5view.jv")
+        Dim saved As New List(Of XML_Functions.ColumnProperties)
+        saved.Add(New XML_Functions.ColumnProperties With {.Name = "Date/time", .Width = 140, .DisplayIndex = 1})
+        saved.Add(New XML_Functions.ColumnProperties With {.Name = "Receipt info", .Visible = False, .Frozen = True})
+        Assert.True(New XML_Functions().SaveColumnProperties(file, saved))
+
+        Dim loaded = New XML_Functions().LoadColumnProperties(file)
+
+        Assert.Equal({"Date/time|140|True|1|False", "Receipt info|100|False|0|True"},
+                     loaded.Select(Function(p) String.Join("|", p.Name, p.Width, p.Visible, p.DisplayIndex, p.Frozen)))
+    End Sub
+
+    <Fact>
+    Public Sub SelectedRowsOpenInANewJournalWindow()
+        Dim frm = Open(Journal)
+        CalneLor.My.MySettings.Default.frmOptionsOpenNewJournalWindowAs = 1
+        frm.DataGridView1.ClearSelection()
+        frm.DataGridView1.Rows(2).Selected = True
+        frm.DataGridView1.Rows(1).Selected = True
+
+        frm.MenuNewWindow.PerformClick()
+        Application.DoEvents()
+
+        Dim part = CalneLor.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmJournal).Last()
+        Assert.NotSame(frm, part)
+        Assert.Equal({"1", "2"}, part.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Receipt number").Value.ToString))
+        part.Close()
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OptionsPushTheColumnLayoutIntoOpenJournalWindows()
+        Dim frm = Open(Journal)
+        Dim options As New frmOptions
+        options.Show()
+        options.TabControl1.SelectedTab = options.optView
+        Application.DoEvents()
+        Dialog(Of Form)(Sub() options.btnResetColumnsProperties.PerformClick(), MessageBox)
+        options.chkBoxVisibleColumns.SetItemChecked(2, False)
+
+        options.Close()
+
+        Assert.False(frm.DataGridView1.Columns("ECR no").Visible)
+        Assert.True(frm.DataGridView1.Columns("Receipt info").Visible)
+        Assert.Equal(100, frm.DataGridView1.Columns("Receipt info").Width)
+        CalneLor.My.MySettings.Default.frmOptionsVisibleColumns.Clear()
+        CalneLor.My.MySettings.Default.Save()
+        frm.Close()
+    End Sub
+
+End Class
