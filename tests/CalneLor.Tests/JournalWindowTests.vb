@@ -253,4 +253,40 @@ Public Class JournalWindowTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub CustomColorsFromTheColorListsReplaceTheDefaults()
+        Dim settings = CalneLor.My.MySettings.Default
+        settings.frmOptionsUseCustomColors = True
+        settings.frmColorReceiptInfo.Clear()
+        settings.frmColorReceiptInfo.AddRange({"+++ H E A D E R +++", "Invoice"})
+        settings.frmColorsColors.Clear()
+        settings.frmColorsColors.AddRange({"FF0000", "00FF00"})
+
+        Dim frm = Open(Journal)
+
+        settings.frmOptionsUseCustomColors = False
+        Assert.Equal(Drawing.Color.FromArgb(255, 0, 0).ToArgb, frm.DataGridView1.Rows(0).DefaultCellStyle.BackColor.ToArgb)
+        Assert.Equal(Drawing.Color.FromArgb(0, 255, 0).ToArgb, frm.DataGridView1.Rows(2).DefaultCellStyle.BackColor.ToArgb)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ColumnLayoutIsSavedOnCloseAndAppliedOnOpen()
+        Dim settings = CalneLor.My.MySettings.Default
+        settings.frmOptionsSaveColumnsWidth = True
+        Dim frm = Open(Journal)
+        frm.DataGridView1.Columns("Receipt info").Width = 150
+        frm.Close()
+        Assert.Equal("150", settings.frmOptionsColumnsWidth(3))
+
+        settings.frmOptionsVisibleColumns.Clear()
+        settings.frmOptionsVisibleColumns.AddRange({"0", "3"})
+        frm = Open(Journal)
+        settings.frmOptionsVisibleColumns.Clear()
+
+        Assert.Equal({"Index", "Receipt info"}, frm.DataGridView1.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.Name))
+        Assert.Equal(150, frm.DataGridView1.Columns("Receipt info").Width)
+        frm.Close()
+    End Sub
+
 End Class
