@@ -1,5 +1,9 @@
 Imports CalneLor
 
+' The imports rewrite the SQLite tables beside the test host that other tests read, so the test
+' classes run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' The journal window as frmMain opens it after the licence check: New frmJournal,
 ''' ImportJnlFile, Show. journal.txt holds a header, two invoices and report lines;
