@@ -164,17 +164,18 @@ static int parse(const char *path, Dump *d)
     return res;
 }
 
-static void load_ref(void)
+static int load_ref(void)
 {
     Dl_info info;
     char path[4096];
-    if (ref_loaded) return;
-    ref_loaded = 1;
-    if (!dladdr((void *)load_ref, &info) || !info.dli_fname) return;
+    if (ref_loaded) return 1;
+    if (!dladdr((void *)load_ref, &info) || !info.dli_fname) return 0;
     snprintf(path, sizeof path, "%s", info.dli_fname);
     char *slash = strrchr(path, '/');
     snprintf(slash ? slash + 1 : path, sizeof path - (slash ? slash + 1 - path : 0), "VPOSPROG.DAT");
-    if (parse(path, &ref)) fprintf(stderr, "VPOSPROG stand-in: no data file %s\n", path);
+    if (parse(path, &ref)) fprintf(stderr, "VPOSPROG stand-in: cannot read data file %s\n", path);
+    else ref_loaded = 1;
+    return ref_loaded;
 }
 
 /* Copies s into buf (len bytes with the terminator) without cutting a UTF-8 sequence. */
@@ -230,16 +231,15 @@ static int field_count(Table *tb)
     return max;
 }
 
+/* Fails (1) when the module's own data file cannot be read. */
 int ProgModuleInit(int Size, int HwType, int LangId)
 {
-    (void)HwType; (void)LangId;
-    if (Size <= 0) return 1;
+    (void)Size; (void)HwType; (void)LangId;
     free_dump(&dump);
     dump_loaded = 0;
     cur = NULL;
-    load_ref();
-    initialized = 1;
-    return 0;
+    initialized = load_ref();
+    return initialized ? 0 : 1;
 }
 
 int MemLoadFromFileResult(const char *FileName)
