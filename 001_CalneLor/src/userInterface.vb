@@ -248,9 +248,9 @@ Public Class userInterface
 
         Dim result As Boolean = True
         Dim appL As Microsoft.Office.Interop.Excel.Application
-        ' A new Application is created only when no EXCEL process exists. appL is then always
+        ' A new Application is created only when no EXCEL process exists. appL is then
         ' reassigned from GetActiveObject, so the instance used is the one registered as
-        ' active, not necessarily the one just created.
+        ' active; where none can be had, the one just created is kept.
         Dim processes() As Process = Process.GetProcessesByName("EXCEL")
 
         Dim iCount As Integer = processes.Count
@@ -258,7 +258,10 @@ Public Class userInterface
             'No EXCEL Instance running, create a new one
             appL = New Microsoft.Office.Interop.Excel.Application()
         End If
-        appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+        Try
+            appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+        Catch ex As Exception
+        End Try
 
         ' If the active object is missing or is not an Excel Application, the export reports
         ' False without touching any workbook.
@@ -562,7 +565,7 @@ Public Class userInterface
         Dim result As Boolean = True
         Dim appL As Microsoft.Office.Interop.Excel.Application
         ' Same instance handling as the DataTable export: create only when no EXCEL process
-        ' exists, then always attach to the active object.
+        ' exists, then attach to the active object where one can be had.
         Dim processes() As Process = Process.GetProcessesByName("EXCEL")
 
         Dim iCount As Integer = processes.Count
@@ -570,7 +573,10 @@ Public Class userInterface
             'No EXCEL Instance running, create a new one
             appL = New Microsoft.Office.Interop.Excel.Application()
         End If
-        appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+        Try
+            appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+        Catch ex As Exception
+        End Try
 
         If appL Is Nothing Then
             result = False
