@@ -1,18 +1,7 @@
 Imports CalneLor
 
+<Collection("Console")>
 Public Class ExcelExportTests
-
-    ' Runs an export and returns what the Excel stand-in wrote when the program made it visible.
-    Private Shared Function Exported(ByVal export As Func(Of userInterface, Boolean), ByRef result As Boolean) As String
-        Dim out As New StringWriter, stdout As TextWriter = Console.Out
-        Console.SetOut(out)
-        Try
-            result = export(New userInterface)
-        Finally
-            Console.SetOut(stdout)
-        End Try
-        Return out.ToString.Replace(vbCrLf, vbLf)
-    End Function
 
     Private Shared Function Grid() As DataGridView
         Dim table As New DataTable
@@ -32,7 +21,7 @@ Public Class ExcelExportTests
     <Fact>
     Public Sub GridExportWritesHeaderRowsAndTableStyleToANewSheet()
         Dim ok As Boolean
-        Dim text As String = Exported(Function(ui) ui.ExcelExport("", Grid(), userInterface.ExportTableStyles.TableStyleDark3), ok)
+        Dim text As String = Printed(Sub() ok = New userInterface().ExcelExport("", Grid(), userInterface.ExportTableStyles.TableStyleDark3))
         Assert.True(ok)
         Assert.Equal("Excel sheet: Tabelle2" & vbLf &
                      "Table: Tabelle2 A1:B3 TableStyleDark3" & vbLf &
@@ -48,7 +37,7 @@ Public Class ExcelExportTests
         table.Columns.Add("Receipt")
         table.Rows.Add("1")
         Dim ok As Boolean
-        Dim text As String = Exported(Function(ui) ui.ExcelExport("", table), ok)
+        Dim text As String = Printed(Sub() ok = New userInterface().ExcelExport("", table))
         Assert.True(ok)
         Assert.Equal("Excel sheet: Lanrabex eJournal Auswertung" & vbLf &
                      "Table: Tabelle2 A1:A2 TableStyleLight9" & vbLf &
@@ -58,7 +47,7 @@ Public Class ExcelExportTests
     <Fact>
     Public Sub StyleNoneWritesCellsWithoutTable()
         Dim ok As Boolean
-        Dim text As String = Exported(Function(ui) ui.ExcelExport("", Grid(), userInterface.ExportTableStyles.TableStyleNone), ok)
+        Dim text As String = Printed(Sub() ok = New userInterface().ExcelExport("", Grid(), userInterface.ExportTableStyles.TableStyleNone))
         Assert.True(ok)
         Assert.DoesNotContain("Table:", text)
         Assert.Contains("PLU" & vbTab & "Amount" & vbLf, text)
@@ -66,8 +55,7 @@ Public Class ExcelExportTests
 
     <Fact>
     Public Sub AWorkbookThatIsNotOpenThrowsToTheCaller()
-        Dim ok As Boolean
-        Assert.Throws(Of ArgumentException)(Function() Exported(Function(ui) ui.ExcelExport("Report.xlsx", Grid(), userInterface.ExportTableStyles.TableStyleLight1), ok))
+        Assert.Throws(Of ArgumentException)(Function() New userInterface().ExcelExport("Report.xlsx", Grid(), userInterface.ExportTableStyles.TableStyleLight1))
     End Sub
 
 End Class
