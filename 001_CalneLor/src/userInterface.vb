@@ -248,20 +248,17 @@ Public Class userInterface
 
         Dim result As Boolean = True
         Dim appL As Microsoft.Office.Interop.Excel.Application
-        ' A new Application is created only when no EXCEL process exists. appL is then
-        ' reassigned from GetActiveObject, so the instance used is the one registered as
-        ' active; where none can be had, the one just created is kept.
+        ' A new Application is created and used when no EXCEL process exists. Otherwise appL
+        ' is attached through GetActiveObject to the instance registered as active.
         Dim processes() As Process = Process.GetProcessesByName("EXCEL")
 
         Dim iCount As Integer = processes.Count
         If iCount = 0 Then
             'No EXCEL Instance running, create a new one
             appL = New Microsoft.Office.Interop.Excel.Application()
-        End If
-        Try
+        Else
             appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
-        Catch ex As Exception
-        End Try
+        End If
 
         ' If the active object is missing or is not an Excel Application, the export reports
         ' False without touching any workbook.
@@ -564,19 +561,17 @@ Public Class userInterface
 
         Dim result As Boolean = True
         Dim appL As Microsoft.Office.Interop.Excel.Application
-        ' Same instance handling as the DataTable export: create only when no EXCEL process
-        ' exists, then attach to the active object where one can be had.
+        ' Same instance handling as the DataTable export: create when no EXCEL process exists,
+        ' else attach to the active object.
         Dim processes() As Process = Process.GetProcessesByName("EXCEL")
 
         Dim iCount As Integer = processes.Count
         If iCount = 0 Then
             'No EXCEL Instance running, create a new one
             appL = New Microsoft.Office.Interop.Excel.Application()
-        End If
-        Try
+        Else
             appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
-        Catch ex As Exception
-        End Try
+        End If
 
         If appL Is Nothing Then
             result = False
