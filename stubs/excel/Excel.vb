@@ -135,7 +135,9 @@ Namespace Microsoft.Office.Interop.Excel
                 Return New Range(Me, CInt(RowIndex), CInt(ColumnIndex), CInt(RowIndex), CInt(ColumnIndex))
             End Get
             Set(value As Object)
-                CType(Cells(RowIndex, ColumnIndex), Range).Value = value
+                ' A cell formatted as text ("@") keeps the value's text.
+                Dim key As (Integer, Integer) = (CInt(RowIndex), CInt(ColumnIndex))
+                Values(key) = If(Formats.ContainsKey(key) AndAlso Equals(Formats(key), "@"), Convert.ToString(value), value)
             End Set
         End Property
 
@@ -179,20 +181,7 @@ Namespace Microsoft.Office.Interop.Excel
             Me.LastColumn = LastColumn
         End Sub
 
-        ' A cell formatted as text ("@") keeps the value's text.
-        Public Property Value As Object
-            Get
-                Return If(Sheet.Values.ContainsKey((Row, Column)), Sheet.Values((Row, Column)), Nothing)
-            End Get
-            Set(value As Object)
-                Sheet.Values((Row, Column)) = If(Equals(NumberFormat, "@"), Convert.ToString(value), value)
-            End Set
-        End Property
-
-        Public Property NumberFormat As Object
-            Get
-                Return If(Sheet.Formats.ContainsKey((Row, Column)), Sheet.Formats((Row, Column)), "General")
-            End Get
+        Public WriteOnly Property NumberFormat As Object
             Set(value As Object)
                 Sheet.Formats((Row, Column)) = value
             End Set
