@@ -1,6 +1,6 @@
 Imports CalneLor
 
-' What the stand-ins print, and the menu items of the program's forms.
+' What the stand-ins print while the program runs an action.
 Friend Module StandIn
 
     Function Printed(ByVal run As System.Action) As String
@@ -14,15 +14,6 @@ Friend Module StandIn
         Return out.ToString.Replace(vbCrLf, vbLf)
     End Function
 
-    ' The program's forms keep their controls and menu items in Friend members.
-    Function Member(Of T)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.GetType.GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(frm), T)
-    End Function
-
-    Function Clicked(ByVal frm As Form, ByVal item As String) As String
-        Return Printed(Sub() Member(Of ToolStripItem)(frm, item).PerformClick())
-    End Function
-
 End Module
 
 <Collection("Console")>
@@ -30,7 +21,7 @@ Public Class MailTests
 
     <Fact>
     Public Sub RegistrationDraftAsksForTheLicence()
-        Dim text As String = Clicked(New frmMain, "MenuRegistration")
+        Dim text As String = Printed(Sub() Call New frmMain().MenuRegistration.PerformClick())
         Assert.StartsWith("Outlook draft" & vbLf & "To: register@software.example" & vbLf & "Subject: Lizenzanforderung für JIM" & vbLf &
                           "<span style='font-size:11.0pt;font-family:""Calibri"" '>JIM-Version: ", text)
         Assert.Contains("JIM-Licsence key: ", text)
@@ -39,25 +30,27 @@ Public Class MailTests
     <Fact>
     Public Sub ErrorLogDraftCarriesTheErrors()
         Dim frm As New frmShowErrorLog
-        Member(Of RichTextBox)(frm, "rTxtErrors").Text = "Line 7: unknown record"
+        frm.rTxtErrors.Text = "Line 7: unknown record"
         Assert.Equal("Outlook draft" & vbLf & "To: support@errorlog.example" & vbLf & "Subject: JIM - Error Log" & vbLf &
-                     "Line 7: unknown record" & vbLf, Clicked(frm, "MenuSendMail"))
+                     "Line 7: unknown record" & vbLf, Printed(AddressOf frm.MenuSendMail.PerformClick))
     End Sub
 
     <Fact>
     Public Sub TextInfosDraftCarriesTitleAndText()
         Dim frm As New frmShowTextInfos With {.Text = "Receipt 12"}
-        Member(Of RichTextBox)(frm, "RichTextBox1").Text = "Total 12,50"
-        Assert.Equal("Outlook draft" & vbLf & "To: " & vbLf & "Subject: JIM - Receipt 12" & vbLf & "Total 12,50" & vbLf, Clicked(frm, "MenuSendMail"))
+        frm.RichTextBox1.Text = "Total 12,50"
+        Assert.Equal("Outlook draft" & vbLf & "To: " & vbLf & "Subject: JIM - Receipt 12" & vbLf & "Total 12,50" & vbLf,
+                     Printed(AddressOf frm.MenuSendMail.PerformClick))
     End Sub
 
     <Fact>
     Public Sub JournalDetailsDraftOfTheDocumentationIsHtml()
         Dim frm As New frmShowJournalDetails With {.Text = "Record 3"}
-        Member(Of TabControl)(frm, "TabControl1").SelectedTab = Member(Of TabPage)(frm, "TabSourceDoc")
-        Member(Of RichTextBox)(frm, "RichTextBox2").Text = "Field 1" & vbLf & "Value"
+        frm.TabControl1.SelectedTab = frm.TabSourceDoc
+        frm.RichTextBox2.Text = "Field 1" & vbLf & "Value"
         Assert.Equal("Outlook draft" & vbLf & "To: " & vbLf & "Subject: JIM - Record 3" & vbLf &
-                     "<span style='font-size:10.0pt;font-family:""Courier New"" '>Field&nbsp;1<br>Value</span>" & vbLf, Clicked(frm, "MenuSendMail"))
+                     "<span style='font-size:10.0pt;font-family:""Courier New"" '>Field&nbsp;1<br>Value</span>" & vbLf,
+                     Printed(AddressOf frm.MenuSendMail.PerformClick))
     End Sub
 
 End Class
