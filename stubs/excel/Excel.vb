@@ -6,7 +6,6 @@
 Namespace Microsoft.Office.Interop.Excel
 
     Public Class Application
-        Private m_Visible As Boolean
         Friend ActiveSheet As Worksheet
         Public ReadOnly Property Workbooks As New Workbooks(Me)
         Public ReadOnly Property ActiveWindow As New Window
@@ -32,12 +31,8 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public Property Visible As Boolean
-            Get
-                Return m_Visible
-            End Get
+        Public WriteOnly Property Visible As Boolean
             Set(value As Boolean)
-                m_Visible = value
                 If value Then
                     For Each wkb As Workbook In Workbooks.List
                         For Each wks As Worksheet In wkb.Worksheets.List

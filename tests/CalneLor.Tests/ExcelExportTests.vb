@@ -1,6 +1,5 @@
 Imports CalneLor
 
-<Collection("Console")>
 Public Class ExcelExportTests
 
     Private Shared Function Grid() As DataGridView

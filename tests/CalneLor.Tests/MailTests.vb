@@ -1,5 +1,9 @@
 Imports CalneLor
 
+' Forms are built and the console redirected by tests in several classes; libgdiplus crashes
+' when forms are built on two threads at once, and one test would read another's output.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' What the stand-ins print while the program runs an action.
 Friend Module StandIn
 
@@ -16,7 +20,6 @@ Friend Module StandIn
 
 End Module
 
-<Collection("Console")>
 Public Class MailTests
 
     <Fact>
