@@ -2,7 +2,7 @@ Public Class MsgUpdateInfo
     Public isServerAvailable As Boolean = False
     Public isUpdateAvailable As Boolean = False
 
-    Public ReadOnly downloadPath As String = "\\fileserver.example\Docs\Alle\Vectron-Tools\"
+    Public ReadOnly downloadPath As String = My.Settings.MsgUpdateInfoDownloadPath
     Public ReadOnly downloadFile As String = "JIM-Setup.exe"
     ''' <summary>
     ''' Initializers run in declaration order, so downloadPath and downloadFile are already set

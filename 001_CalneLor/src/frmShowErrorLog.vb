@@ -215,7 +215,7 @@ Public Class frmShowErrorLog
     End Function
 
     Private Function PostMsTeamsAdaptiveCard(message As String) As Boolean
-        Const url As String = "https://prod-192.westeurope.logic.azure.com:443/workflows/<WORKFLOW_ID>/triggers/manual/paths/invoke?api-version=2016-06-01&sp=%2Ftriggers%2Fmanual%2Frun&sv=1.0&sig=<SIGNATURE>"
+        Dim url As String = My.Settings.frmShowErrorLogMsTeamsUrl
 
         Dim clnt As New Net.WebClient()
         clnt.Headers.Add("Content-Type:application/json")

@@ -830,6 +830,30 @@ Namespace My
                 Me("frmOptionsInternalsSoundFile") = value
             End Set
         End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("\\fileserver.example\Docs\Alle\Vectron-Tools\")>  _
+        Public Property MsgUpdateInfoDownloadPath() As String
+            Get
+                Return CType(Me("MsgUpdateInfoDownloadPath"),String)
+            End Get
+            Set
+                Me("MsgUpdateInfoDownloadPath") = value
+            End Set
+        End Property
+
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://prod-192.westeurope.logic.azure.com:443/workflows/<WORKFLOW_ID>/triggers/manual/paths/invoke?api-version=2016-06-01&sp=%2Ftriggers%2Fmanual%2Frun&sv=1.0&sig=<SIGNATURE>")>  _
+        Public Property frmShowErrorLogMsTeamsUrl() As String
+            Get
+                Return CType(Me("frmShowErrorLogMsTeamsUrl"),String)
+            End Get
+            Set
+                Me("frmShowErrorLogMsTeamsUrl") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
