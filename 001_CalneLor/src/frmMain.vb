@@ -44,6 +44,8 @@ Public Class frmMain
     End Sub
 
     Public Sub ShowUpdateInfo(sender As Object, updateInfo As MsgUpdateInfo)
+        ' Raised on the update check's worker thread; the window and the status strip are the UI thread's.
+        If InvokeRequired Then Invoke(New Action(Of Object, MsgUpdateInfo)(AddressOf ShowUpdateInfo), sender, updateInfo) : Return
 
         If updateInfo.isServerAvailable Then
 
