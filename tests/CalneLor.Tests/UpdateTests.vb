@@ -31,8 +31,10 @@ Public Class UpdateTests
     Public Sub AnotherVersionOnTheShareShowsTheUpdateWindowWithTheNotes()
         Dim window As frmUpdateAndNotifications = Nothing
         Dim notes As String = Nothing
+        Dim onUiThread As Boolean
         Dim cancel = Sub(f As Form)
                          window = f
+                         onUiThread = Not window.InvokeRequired
                          notes = window.RichTextBox1.Text
                          window.ToolStripButtonCancel.PerformClick()
                      End Sub
@@ -41,6 +43,7 @@ Public Class UpdateTests
         End Using
 
         Assert.Equal("JIM - new update available (1.0.0.0)", window.Text)
+        Assert.True(onUiThread)
         Assert.Equal("Notes of the new version", notes.Trim())
         Assert.Equal({"Update", "Cancel"}, {window.ToolStripButtonUpdate.Text, window.ToolStripButtonCancel.Text})
         Assert.False(window.Visible)
