@@ -5,11 +5,17 @@ Public Class TeamsTests
 
     Private Const Url As String = "http://127.0.0.1:8317/workflows/test/"
 
-    ' The error text carries a new id each time, so Load treats it as not posted yet.
-    Private Shared Function ShowErrorLog(vposVersion As String) As frmShowErrorLog
+    ' The error text carries a new id each time, so Load treats it as not posted yet, unless it is
+    ' stored as posted.
+    Private Shared Function ShowErrorLog(vposVersion As String, Optional shareAnswered As Boolean = True, Optional posted As Boolean = False) As frmShowErrorLog
+        Global.CalneLor.globals.GlobalIsAllowedToPostInTeams = shareAnswered
         Global.CalneLor.My.MySettings.Default.frmShowErrorLogMsTeamsUrl = Url
         Dim log As New frmShowErrorLog With {.VposVersion = vposVersion}
         log.rTxtErrors.Text = "RecNo = 12" & vbLf & "1 = 4711" & vbLf & "2 = " & Guid.NewGuid().ToString() & vbLf
+        If posted Then
+            Global.CalneLor.My.MySettings.Default.frmShowErrorLogLastErrorMsg = log.rTxtErrors.Text
+            Global.CalneLor.My.MySettings.Default.frmShowErrorLogLastErrorMsgPostetd = True
+        End If
         log.Show()
         Return log
     End Function
@@ -32,7 +38,6 @@ Public Class TeamsTests
 
     <Fact>
     Public Sub PostInMsTeamsSendsTheCardOfTheErrorText()
-        Global.CalneLor.globals.GlobalIsAllowedToPostInTeams = True
         Dim bodies As New List(Of String)
         Using listener = Listen(bodies), answers As New ModalAnswers(ModalAnswers.Press(DialogResult.OK))
             ' A "T" version is one of the program's own: no offer on Shown, only the menu item.
@@ -53,7 +58,6 @@ Public Class TeamsTests
 
     <Fact>
     Public Sub ShownOffersThePostAndAsksForTheTicket()
-        Global.CalneLor.globals.GlobalIsAllowedToPostInTeams = True
         Dim bodies As New List(Of String)
         Using listener = Listen(bodies), answers As New ModalAnswers(ModalAnswers.Press(DialogResult.Yes), ModalAnswers.Press(DialogResult.OK, "4711"), ModalAnswers.Press(DialogResult.OK))
             ShowErrorLog("6.1.2").Close()
@@ -70,18 +74,9 @@ Public Class TeamsTests
     <InlineData("6.1.2", False, False)>
     <InlineData("6.1.2", True, True)>
     Public Sub ShownOffersNothingOutsideItsRule(vposVersion As String, shareAnswered As Boolean, posted As Boolean)
-        Global.CalneLor.globals.GlobalIsAllowedToPostInTeams = shareAnswered
         Dim bodies As New List(Of String)
         Using listener = Listen(bodies), answers As New ModalAnswers()
-            Dim log As New frmShowErrorLog With {.VposVersion = vposVersion}
-            log.rTxtErrors.Text = "RecNo = 12" & vbLf & Guid.NewGuid().ToString()
-            If posted Then
-                Global.CalneLor.My.MySettings.Default.frmShowErrorLogLastErrorMsg = log.rTxtErrors.Text
-                Global.CalneLor.My.MySettings.Default.frmShowErrorLogLastErrorMsgPostetd = True
-            End If
-            log.Show()
-            Application.DoEvents()
-            log.Close()
+            ShowErrorLog(vposVersion, shareAnswered, posted).Close()
 
             Assert.Empty(answers.Texts)
             Assert.Empty(bodies)
@@ -90,7 +85,6 @@ Public Class TeamsTests
 
     <Fact>
     Public Sub PostInMsTeamsWithTheWebhookDownSaysItFailed()
-        Global.CalneLor.globals.GlobalIsAllowedToPostInTeams = True
         Using answers As New ModalAnswers(ModalAnswers.Press(DialogResult.OK))
             Dim log = ShowErrorLog("6.1.2T")
             log.MenuPostInMSTeams.PerformClick()
