@@ -24,6 +24,7 @@ Public Class UpdateTests
             Application.DoEvents()
             Threading.Thread.Sleep(10)
         Loop
+        Directory.Delete(shareFolder, True)
         Return main
     End Function
 
