@@ -248,17 +248,17 @@ Public Class userInterface
 
         Dim result As Boolean = True
         Dim appL As Microsoft.Office.Interop.Excel.Application
-        ' A new Application is created only when no EXCEL process exists. appL is then always
-        ' reassigned from GetActiveObject, so the instance used is the one registered as
-        ' active, not necessarily the one just created.
+        ' A new Application is created and used when no EXCEL process exists. Otherwise appL
+        ' is attached through GetActiveObject to the instance registered as active.
         Dim processes() As Process = Process.GetProcessesByName("EXCEL")
 
         Dim iCount As Integer = processes.Count
         If iCount = 0 Then
             'No EXCEL Instance running, create a new one
             appL = New Microsoft.Office.Interop.Excel.Application()
+        Else
+            appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
         End If
-        appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
 
         ' If the active object is missing or is not an Excel Application, the export reports
         ' False without touching any workbook.
@@ -561,16 +561,17 @@ Public Class userInterface
 
         Dim result As Boolean = True
         Dim appL As Microsoft.Office.Interop.Excel.Application
-        ' Same instance handling as the DataTable export: create only when no EXCEL process
-        ' exists, then always attach to the active object.
+        ' Same instance handling as the DataTable export: create when no EXCEL process exists,
+        ' else attach to the active object.
         Dim processes() As Process = Process.GetProcessesByName("EXCEL")
 
         Dim iCount As Integer = processes.Count
         If iCount = 0 Then
             'No EXCEL Instance running, create a new one
             appL = New Microsoft.Office.Interop.Excel.Application()
+        Else
+            appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
         End If
-        appL = TryCast(System.Runtime.InteropServices.Marshal.GetActiveObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
 
         If appL Is Nothing Then
             result = False
