@@ -15,14 +15,14 @@ Public Class VppDumpTests
     Public Sub DumpDialogCountsRecordsAndEachButtonExportsItsJournalForJournalFile()
         Dim frm As New frmOpenDump(SampleDump)
         frm.Show()
-        Assert.Equal("Journal Records: 12", frm.Controls.Find("GroupBox1", True)(0).Text)
-        Assert.Equal("Journal in Net Records: 3", frm.Controls.Find("GroupBox2", True)(0).Text)
-        Assert.Equal("Event Journal Records: 2", frm.Controls.Find("GroupBox3", True)(0).Text)
+        Assert.Equal("Journal Records: 12", frm.GroupBox1.Text)
+        Assert.Equal("Journal in Net Records: 3", frm.GroupBox2.Text)
+        Assert.Equal("Event Journal Records: 2", frm.GroupBox3.Text)
 
         Dim ExportFiles As New List(Of String)
-        For Each ButtonName In {"Button1", "Button2", "Button3"}
+        For Each DumpButton In {frm.Button1, frm.Button2, frm.Button3}
             frm.Show()
-            CType(frm.Controls.Find(ButtonName, True)(0), Button).PerformClick()
+            DumpButton.PerformClick()
             ExportFiles.Add(frm.ExportFileName)
         Next
         Assert.Equal("0,0,1,1;22,01.01.99;23,00:01;10,0;11,Dump-Export Journal in Net", File.ReadLines(ExportFiles(1)).First)
