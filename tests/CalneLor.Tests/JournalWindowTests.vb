@@ -1,9 +1,5 @@
 Imports CalneLor
 
-' The imports rewrite the SQLite tables beside the test host that other tests read, so the test
-' classes run one after another.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' The journal window as frmMain opens it after the licence check: New frmJournal,
 ''' ImportJnlFile, Show. journal.txt holds a header, two invoices and report lines;
@@ -22,11 +18,6 @@ Public Class JournalWindowTests
         Directory.CreateDirectory(Path.Combine(Application.StartupPath, "SQLiteDB"))
         For Each file In Directory.GetFiles(Path.Combine(Dir, "Data"))
             IO.File.Copy(file, Path.Combine(data, Path.GetFileName(file)), True)
-        Next
-        ' The tables that frmMain exports from the programming module, here empty.
-        For Each name In {"EcrInfoTables", "EcrInfoReports", "EcrInfoProgramming", "EcrInfoGeneralError", "EcrInfoRegistrationError", "EcrInfoKeyFunctions"}
-            Dim file As String = Path.Combine(data, name & ".xml")
-            If Not IO.File.Exists(file) Then Call New XML_Functions().SaveXmlFile(file, New DataTable(name))
         Next
     End Sub
 
@@ -153,6 +144,8 @@ Public Class JournalWindowTests
 
     <Fact>
     Public Sub AnImportWithErrorsOpensTheErrorLog()
+        ' Without the offer to post in MS Teams, which another test may have allowed.
+        GlobalIsAllowedToPostInTeams = False
         Dim frm As frmJournal = Nothing
         Dim log = Dialog(Of frmShowErrorLog)(Sub() frm = Open(Path.Combine(Dir, "journal_error.txt")))
 
