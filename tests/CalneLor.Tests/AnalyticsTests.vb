@@ -13,6 +13,7 @@ Public Class AnalyticsTests
         Assert.Equal(2, lines.Length)
         Assert.Matches("^\d\d\.\d\d\.\d{4} \d\d:\d\d:\d\d\tApplication started$", lines(0))
         Assert.EndsWith(vbTab & "Application closed", lines(1))
+        File.Delete(logFile)
     End Sub
 
 End Class
