@@ -137,6 +137,8 @@ Public Class JournalData
 
         With JournalTable
             Dim LastIndex As Integer = .Rows.Count - 1
+            ' The row before a later header ends at its last record line, as SetEOF ends the last row.
+            If LastIndex > -1 AndAlso TypeOf .Rows(LastIndex)("Line no end") Is DBNull Then .Rows(LastIndex)("Line no end") = LastRecordLineNo
 
             ' The header ID is random, so it differs on every run over the same file.
             Dim CurrentUniqueID = Guid.NewGuid()

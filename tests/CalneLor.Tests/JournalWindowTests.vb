@@ -121,6 +121,21 @@ Public Class JournalWindowTests
     End Sub
 
     <Fact>
+    Public Sub TheRowBeforeASecondHeaderEndsAtItsOwnLastLine()
+        Dim lines = File.ReadAllLines(Journal).Take(13).ToArray
+        Dim twoHeaders As String = Path.Combine(Path.GetTempPath(), "two_headers.txt")
+        File.WriteAllLines(twoHeaders, lines.Concat(lines))
+        Dim frm = Open(twoHeaders)
+        frm.DataGridView1.ClearSelection()
+        frm.DataGridView1.Rows(2).Selected = True
+
+        Dim text = Dialog(Of frmShowTextInfos)(Sub() frm.MenuSourceText.PerformClick())
+
+        Assert.Equal(String.Join(vbLf, lines.Skip(8)) & vbLf, text.RichTextBox1.Text.Replace(vbCr, ""))
+        frm.Close()
+    End Sub
+
+    <Fact>
     Public Sub AdvancedFilterFiltersTheGridAndResetShowsAllRows()
         Dim frm = Open(Journal)
         frm.MenuFilter.PerformClick()
