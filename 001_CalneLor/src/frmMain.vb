@@ -64,6 +64,8 @@ Public Class frmMain
             ' Without ShowItemToolTips the tooltip of the added icon would not show.
             StatusStrip1.ShowItemToolTips = True
             StatusStrip1.Items.Add(My.Resources.Icon_275).ToolTipText = "Update Server not found"
+            ' Mono lays the strip out again only when asked; without it the new item stays 0 px wide.
+            StatusStrip1.PerformLayout()
 
 
         End If
