@@ -224,6 +224,8 @@ Public Class frmFilter
             RichTextBox1.SelectedRtf = My.Settings.frmFilterRtfText
         Catch ex As Exception
             RichTextBox1.Text = My.Settings.frmFilterRtfText
+            ' Mono leaves the caret at -1 after the failed assignment; the next key would throw.
+            RichTextBox1.SelectionStart = 0
         End Try
 
     End Sub

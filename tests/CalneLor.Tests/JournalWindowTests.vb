@@ -138,9 +138,13 @@ Public Class JournalWindowTests
     <Fact>
     Public Sub AdvancedFilterFiltersTheGridAndResetShowsAllRows()
         Dim frm = Open(Journal)
+        ' A new profile: no stored filter text.
+        CalneLor.My.MySettings.Default.frmFilterRtfText = ""
         frm.MenuFilter.PerformClick()
+        Application.DoEvents()
         Dim filter = Application.OpenForms.OfType(Of frmFilter).Last()
-        Assert.Contains("Receipt info", filter.ViewCols)
+        filter.ToolStripColumn.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Receipt info").PerformClick()
+        Assert.Equal("[Receipt info]", filter.RichTextBox1.Text.TrimEnd())
 
         filter.RichTextBox1.Text = "[Receipt number] = '2'"
         filter.MenuBtnFilter.PerformClick()
