@@ -760,9 +760,9 @@ Public Class frmMain
     Private Sub MenuJournalWindow_Click(sender As Object, e As EventArgs) Handles MenuJournalWindow.Click
 
         For Each ChildForm As Form In Me.MdiChildren
-            ' Tag "Main" marks journal windows; the first one found gets the focus.
+            ' Tag "Main" marks journal windows; the first one found is activated.
             If ChildForm.Tag = "Main" Then
-                ChildForm.Focus()
+                ChildForm.Activate()
                 Exit Sub
             End If
         Next
