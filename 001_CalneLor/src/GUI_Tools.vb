@@ -12,13 +12,19 @@ Public Class GUI_Tools
     End Sub
 
     ''' <summary>
-    ''' Mono leaves the MDI window manager's LocationChanged handler on a form that leaves its MDI
-    ''' parent, and that handler then throws. Called just before MdiParent is set to Nothing.
+    ''' Mono leaves the MDI window manager's handlers on a form that leaves its MDI parent, and
+    ''' they then throw on a move or resize; nor does it take the form's merged menu items back out
+    ''' of the parent's menu. Called just before MdiParent is set to Nothing.
     ''' </summary>
-    Public Shared Sub RemoveMdiLocationHandler(ByVal frm As Form)
-        Dim fi As FieldInfo = GetType(Control).GetField("LocationChangedEvent", BindingFlags.Static Or BindingFlags.NonPublic)
-        If fi Is Nothing Then Exit Sub
+    Public Shared Sub LeaveMdiParent(ByVal frm As Form)
+        ToolStripManager.RevertMerge(frm.MdiParent.MainMenuStrip, frm.MainMenuStrip)
         Dim handlers As ComponentModel.EventHandlerList = GetType(ComponentModel.Component).GetProperty("Events", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(frm, Nothing)
-        handlers.RemoveHandler(fi.GetValue(Nothing), handlers(fi.GetValue(Nothing)))
+        For Each fi As FieldInfo In GetType(Control).GetFields(BindingFlags.Static Or BindingFlags.NonPublic).Concat(GetType(Form).GetFields(BindingFlags.Static Or BindingFlags.NonPublic))
+            Dim key As Object = fi.GetValue(Nothing)
+            If key Is Nothing OrElse handlers(key) Is Nothing Then Continue For
+            For Each handler As [Delegate] In handlers(key).GetInvocationList
+                If handler.Target IsNot Nothing AndAlso handler.Target.GetType.Name = "MdiWindowManager" Then handlers.RemoveHandler(key, handler)
+            Next
+        Next
     End Sub
 End Class

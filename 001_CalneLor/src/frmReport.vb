@@ -141,7 +141,7 @@ Public Class frmReport
         If ToolStripPinStatus.Tag = "Mdi" Then
             ToolStripPinStatus.Tag = "Window"
             ToolStripPinStatus.Image = My.Resources.Resources.icons8_stecknadel_164
-            GUI_Tools.RemoveMdiLocationHandler(Me)
+            GUI_Tools.LeaveMdiParent(Me)
             Me.MdiParent = Nothing
             MenuStrip1.Visible = True
         Else

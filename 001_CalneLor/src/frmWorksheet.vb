@@ -157,7 +157,7 @@ Public Class frmWorksheet
         If ToolStripPinStatus.Tag = "Mdi" Then
             ToolStripPinStatus.Tag = "Window"
             ToolStripPinStatus.Image = My.Resources.icons8_stecknadel_164
-            GUI_Tools.RemoveMdiLocationHandler(Me)
+            GUI_Tools.LeaveMdiParent(Me)
             MdiParent = Nothing
             MenuStrip1.Visible = True
         Else

@@ -32,6 +32,19 @@ Public Class MainToolsTests
     End Sub
 
     <Fact>
+    Public Sub AnUnpinnedWorksheetFloatsAndCanBeResized()
+        Dim sheet As New frmWorksheet With {.MdiParent = CalneLor.My.MyProject.Forms.frmMain}
+        sheet.Show()
+
+        sheet.ToolStripPinStatus.PerformClick()
+        sheet.Size = New Drawing.Size(500, 300)
+
+        Assert.Null(sheet.MdiParent)
+        Assert.Equal(New Drawing.Size(500, 300), sheet.Size)
+        sheet.Close()
+    End Sub
+
+    <Fact>
     Public Sub SqliteQueryShowsItsResultInAReportWindow()
         Directory.CreateDirectory(Path.Combine(Application.StartupPath, "SQLiteDB"))
         Dim plus As New DataTable
