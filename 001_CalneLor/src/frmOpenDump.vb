@@ -66,6 +66,8 @@ Public Class frmOpenDump
             MsgBox(MyVpp.StatusText, MsgBoxStyle.Exclamation)
             ' A dump that fails to load ends the whole application, not just this form.
             Application.Exit()
+            ' Under Mono a modal loop keeps the process alive after Exit; once every form is closed it ends here.
+            If Application.OpenForms.Count = 0 Then End
         Else
             MaxUsedRecsJnl = MyVpp.GetMaxUsedRecs(VppWrapper.TableName.tblJournal)
             MaxUsedRecsJnlNet = MyVpp.GetMaxUsedRecs(VppWrapper.TableName.tblJournalInNet)

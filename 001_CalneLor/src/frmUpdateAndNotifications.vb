@@ -56,5 +56,7 @@ Public Class frmUpdateAndNotifications
         End Try
 
         Application.Exit()
+        ' Under Mono a modal loop keeps the process alive after Exit; once every form is closed it ends here.
+        If Application.OpenForms.Count = 0 Then End
     End Sub
 End Class
