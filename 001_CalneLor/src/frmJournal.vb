@@ -81,19 +81,14 @@ Public Class frmJournal
     Private Sub ToolStripButtonColorGrid_Click(sender As Object, e As EventArgs) Handles ToolStripButtonColorGrid.Click
         Dim Watch As Stopwatch = Stopwatch.StartNew
         Dim RowColors As New Dictionary(Of String, Color)
-        ' The lists of frmColors, read the same way as frmColors reads them; else its defaults.
-        If My.Settings.frmOptionsUseCustomColors And My.Settings.frmColorReceiptInfo.Count > 1 Then
-            For i As Integer = 0 To My.Settings.frmColorReceiptInfo.Count - 1
-                RowColors(My.Settings.frmColorReceiptInfo.Item(i)) = ColorTranslator.FromHtml("#" & My.Settings.frmColorsColors.Item(i))
+        ' The palette of frmColors: its stored lists (LoadColors falls back to the defaults while
+        ' they are unset) with custom colours on, else its defaults.
+        Using Colors As New frmColors
+            If My.Settings.frmOptionsUseCustomColors Then Colors.LoadColors() Else Colors.LoadDefaultColors()
+            For Each sRow As DataGridViewRow In Colors.DataGridView1.Rows
+                If sRow.Cells(0).Value IsNot Nothing Then RowColors(sRow.Cells(0).Value.ToString) = sRow.Cells(1).Style.BackColor
             Next
-        Else
-            Using DefaultColors As New frmColors
-                DefaultColors.LoadDefaultColors()
-                For Each sRow As DataGridViewRow In DefaultColors.DataGridView1.Rows
-                    If sRow.Cells(0).Value IsNot Nothing Then RowColors(sRow.Cells(0).Value.ToString) = sRow.Cells(1).Style.BackColor
-                Next
-            End Using
-        End If
+        End Using
         For Each row As DataGridViewRow In DataGridView1.Rows
             Dim Info As String = row.Cells("Receipt info").Value.ToString
             If RowColors.ContainsKey(Info) Then row.DefaultCellStyle.BackColor = RowColors(Info)
