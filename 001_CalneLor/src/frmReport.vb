@@ -149,6 +149,9 @@ Public Class frmReport
             ToolStripPinStatus.Image = My.Resources.Resources.icons8_stecknadel_162
             Me.MdiParent = frmMain
             MenuStrip1.Visible = False
+            ' Mono keeps the old focus flag after MdiParent is set again: move the focus away and back so keys arrive.
+            ToolStrip1.Focus()
+            DataGridView1.Focus()
         End If
     End Sub
 End Class

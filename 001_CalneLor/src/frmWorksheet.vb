@@ -165,6 +165,9 @@ Public Class frmWorksheet
             ToolStripPinStatus.Image = My.Resources.icons8_stecknadel_162
             MdiParent = frmMain
             MenuStrip1.Visible = False
+            ' Mono keeps the old focus flag after MdiParent is set again: move the focus away and back so keys arrive.
+            ToolStrip1.Focus()
+            RichTextBox1.Focus()
         End If
     End Sub
 
