@@ -159,6 +159,7 @@ Public Class VppWrapper
             intFindMode = 1
             ' The seek buffer starts as 256 null characters. VPP writes the found record key into
             ' it, and that key is handed back on the next call.
+            Marshal.FreeHGlobal(objSeekPointer)
             objSeekPointer = Marshal.StringToHGlobalAnsi(New String(Chr(0), intSeekLen))
 
             'enter the table of alarms
@@ -171,6 +172,7 @@ Public Class VppWrapper
             ' Pos." column.
             FormatData = StrDup(intSeekLen - Len(strTemp), Chr(0))
             strSeekText = strTemp & FormatData
+            Marshal.FreeHGlobal(objSeekPointer)
             objSeekPointer = Marshal.StringToHGlobalAnsi(strSeekText)
 
             'Load table infos
@@ -242,7 +244,7 @@ Public Class VppWrapper
                             ' the date/time conversion and type 68 the hex conversion. Both run
                             ' after the %-escape step, so they see escaped text.
                             If TableNo = 49 Or TableNo = 529 Or TableNo = 1089 Then
-                                Res = VPP_Functions.TableGetFieldProperties(PlaneNo, objSeekPointer, Val(objTableInfo.FieldNumbers(intCounter2)), objFldNumPtr, objTypePtr, objKeyPtr)
+                                Res = VPP_Functions.TableGetFieldProperties(PlaneNo, objSeekPointer, If(LoadAllData, intCounter2 + 1, Val(objTableInfo.FieldNumbers(intCounter2))), objFldNumPtr, objTypePtr, objKeyPtr)
                                 intFldType = Marshal.ReadInt32(objTypePtr)
                                 If intFldType = 72 Then
                                     StringValue = ConvVposStrToDateTimeStr(StringValue)
@@ -276,9 +278,10 @@ Public Class VppWrapper
                 'the not assigned positions have to be filled with zeros for VPP to recall the string correctly.
                 FormatData = StrDup(intSeekLen - Len(strTemp), Chr(0))
                 strSeekText = strTemp & FormatData
+                Marshal.FreeHGlobal(objSeekPointer)
                 objSeekPointer = Marshal.StringToHGlobalAnsi(strSeekText)
             Next
-            'leave table, free memory
+            'Finally leaves the table and frees memory
             Dim intType As Integer
             intType = 2
             ' Language id 2 (English in LanguageName) picks the name for the status text, e.g.
@@ -286,7 +289,6 @@ Public Class VppWrapper
             Res = VPP_Functions.GetTableInfoName(TableNo, intType, objStringPointer, intLen)
             StringValue = Marshal.PtrToStringAnsi(objStringPointer)
 
-            VPP_Functions.TableExit() 'leave table
             m_StatusText = "Table: " & StringValue & " (used: " & ModuleCount.ToString & " / max: " & intMaxRecs.ToString & ")"
             m_TableData = tempTable.Copy()
             Return True
@@ -415,6 +417,7 @@ Public Class VppWrapper
                         tempTable.Rows.Add(keyName & strText)
 
                         objSeekText_ = "1" '1 = msgSearchExactMatch
+                        Marshal.FreeHGlobal(objSeekPointer_)
                         objSeekPointer_ = Marshal.StringToHGlobalAnsi(objSeekText_)
                         Res = VPP_Functions.FormGetDataResult(intFormId, objSeekPointer_, intFldNo + 1, objStringPointer, intLength, objStringPointer2, intLength2)
                         strText = Marshal.PtrToStringAnsi(objStringPointer)
@@ -448,6 +451,9 @@ Public Class VppWrapper
                     Next
 
                     'loop records
+                    ' The module writes the found key here, up to intMaxFlds characters.
+                    Marshal.FreeHGlobal(objSeekPointer_)
+                    objSeekPointer_ = Marshal.StringToHGlobalAnsi(objSeekText_.PadRight(intMaxFlds, Chr(0)))
                     For intRowNo = 0 To intMaxRecs - 1 'use intMaxRecs instead of intDataBuffLen
                         Res = VPP_Functions.FormFindRecResult(intFormId, objSeekPointer_, intMaxFlds, layer)
                         ' FormFindRecResult reports a found record with 1. Only then is a row
@@ -508,8 +514,6 @@ Public Class VppWrapper
             Marshal.FreeHGlobal(objSeekPointer_)
             Marshal.FreeHGlobal(objStringPointer)
             Marshal.FreeHGlobal(objStringPointer2)
-
-            VPP_Functions.FormDestroy(intFormId)
         End Try
     End Function
 
@@ -587,7 +591,7 @@ Public Class VppWrapper
     ''' "&lt;column 3 value&gt;&lt;3-digit field no&gt;,&lt;value&gt;;" pairs, with the last ";"
     ''' dropped. It expects TableData loaded with LoadAllData False, laid out as column 0 "Rec.
     ''' Pos.", columns 1 and 2 the 901/902 values, column 3 the prefix, and data from column 4 on.
-    ''' Any exception returns "" and leaves the message in StatusText.
+    ''' Any exception returns Nothing and leaves the message in StatusText.
     ''' </summary>
     Private Function ConvJournalData() As String 'export in *.trn file format
         Try
@@ -675,7 +679,7 @@ Public Class VppWrapper
             Return sb.ToString
         Catch ex As Exception
             m_StatusText = "Error conv.journal data - " & ex.Message
-            Return ""
+            Return Nothing
         End Try
     End Function
 
@@ -712,11 +716,10 @@ Public Class VppWrapper
         If m_VppInitialized = True Then Return True
 
         Dim Res As Integer = VPP_Functions.ProgModuleInit(Size, HwType, LangId)
-        ' Initialization reports success with 0. Any other result ends the whole process through
-        ' Environment.Exit(0), so callers never see the status text or the False.
+        ' Initialization reports success with 0. Any other result sets the status text and gives
+        ' False.
         If Res <> 0 Then
             m_StatusText = "Error: init. vpp"
-            Environment.Exit(0)
             Return False
         End If
         m_VppInitialized = True
@@ -820,8 +823,10 @@ Public Class VppWrapper
         End If
 
         Try
+            Dim strJournal As String = ConvJournalData()
+            If strJournal Is Nothing Then Return False
             Using outfile As New StreamWriter(FileName)
-                outfile.Write(ConvJournalData)
+                outfile.Write(strJournal)
             End Using
         Catch ex As Exception
             m_StatusText = "Error: writing file - " & ex.Message
@@ -832,12 +837,13 @@ Public Class VppWrapper
     End Function
 
     ''' <summary>
-    ''' Loads the same way as ExportJournalTable, but returns the text instead of writing it.
+    ''' Loads the same way as ExportJournalTable, but returns the text instead of writing it, or
+    ''' Nothing on failure.
     ''' </summary>
     Public Function GetJournalTable(ByVal TableNo As TableName) As String 'gibt uns den String nur zum Weitherverarbeitung..Returned a Journal table.
         If LoadTableData(TableNo, 1, False) = False Then
             m_StatusText = "Error: loading table"
-            Return False
+            Return Nothing
         Else
             Return ConvJournalData()
         End If

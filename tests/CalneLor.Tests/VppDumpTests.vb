@@ -55,6 +55,12 @@ Public Class VppDumpTests
         Assert.Equal({"7", "3", "Change not allowed"}, Vpp.FormData.Rows(6).ItemArray)
         Assert.False(Vpp.LoadForm(317))
         Assert.Equal("Error: loading form", Vpp.StatusText)
+
+        ' A journal record with more fields than the export layout, first in its table and a
+        ' continuation, which the conversion cannot join to a record before it.
+        Assert.True(Vpp.LoadDump(WriteDump("VPOSDUMP" & vbNewLine & "TABLE 49 10 Journal|Journal" & vbNewLine & "PLANE 1" & vbNewLine & "REC N:0|N:0|N:82" & Replace(Space(21), " ", "|T:x"))))
+        Assert.True(Vpp.LoadTable(VppWrapper.TableName.tblJournal), Vpp.StatusText)
+        Assert.False(Vpp.ExportJournalTable(VppWrapper.TableName.tblJournal, Path.GetTempFileName()))
     End Sub
 
     <Fact>
