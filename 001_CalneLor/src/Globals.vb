@@ -1,7 +1,7 @@
 Module globals
     ''' <summary>
     ''' Every name handed out by GetTempFileName is kept here so KillTempFiles can delete it.
-    ''' Nothing in this module removes entries.
+    ''' KillTempFiles empties the list.
     ''' </summary>
     Private m_tempFiles As List(Of String) = New List(Of String)
     Public GlobalIsAllowedToPostInTeams As Boolean = False
@@ -15,10 +15,13 @@ Module globals
 
     Public Sub KillTempFiles()
         For Each File In m_tempFiles
-            ' There is no Try here. A missing or locked file throws, and the loop stops at that
-            ' entry.
-            Kill(File)
+            ' A missing or locked file is skipped, so the others are still deleted.
+            Try
+                Kill(File)
+            Catch ex As Exception
+            End Try
         Next
+        m_tempFiles.Clear()
     End Sub
     Public Function OpenDocument(ByVal DocumentFile As String) As Boolean
 
@@ -63,9 +66,9 @@ Module globals
                     sFileSize = CStr(dFileSize) & " Bytes"
                 Case 1024 To 1048575
                     sFileSize = Format((dFileSize / 1024), "###0.00") & " KB"
-                Case 1048576 To 1043741823
+                Case 1048576 To 1073741823
                     sFileSize = Format((dFileSize / 1048576.0), "###0.00") & " MB"
-                Case Is > 1043741823
+                Case Is > 1073741823
                     sFileSize = Format((dFileSize / 1073741824.0), "###0.00") & " GB"
                 Case Else
                     sFileSize = "0 bytes"

@@ -189,10 +189,9 @@ Public Class HeaderData
             For Each tmpSegment In Element
                 SegmentTemp = Split(tmpSegment, ",")
                 ' Add throws ArgumentException when a field number appears twice in the line. A
-                ' segment without a comma, including the empty one left by a trailing ";", throws
-                ' IndexOutOfRangeException. Only the text between the first and second comma is
-                ' kept as the value.
-                TmpDicHeaderInfos.Add(SegmentTemp(0), SegmentTemp(1))
+                ' segment without a comma, such as the empty one left by a trailing ";", is
+                ' skipped. Only the text between the first and second comma is kept as the value.
+                If SegmentTemp.Length > 1 Then TmpDicHeaderInfos.Add(SegmentTemp(0), SegmentTemp(1))
             Next
             For Each tmpDicEintrag As KeyValuePair(Of String, String) In TmpDicHeaderInfos
                 ' Field numbers not listed here are ignored. Numbers are compared as text, so "01"

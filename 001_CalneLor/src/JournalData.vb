@@ -218,12 +218,12 @@ Public Class JournalData
             End Sub
         )
         ' Several fields on one line are separated by ";". The first field's value ends at the
-        ' first ";", and each further part is a "field,value" pair.
+        ' first ";", and each further part is a "field,value" pair. A value keeps its own commas.
         If Chunks.Length > 4 Then
             Dim SubChunks = Line.Split(";")
-            AddRecord.Invoke(Chunks(2), Chunks(3).Substring(0, Chunks(3).IndexOf(";")))
+            AddRecord.Invoke(Chunks(2), SubChunks(0).Split(New Char() {","c}, 4)(3))
             For i As Integer = 1 To SubChunks.Length - 1
-                Dim InnerChunks As String() = SubChunks(i).Split(",")
+                Dim InnerChunks As String() = SubChunks(i).Split(New Char() {","c}, 2)
                 AddRecord.Invoke(InnerChunks(0), InnerChunks(1))
             Next
         Else

@@ -110,10 +110,11 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
         If Data.Length > 4 Then
             Dim SubData() As String = Line.Split(";")
 
-            Set_JnlRecord.Invoke(Data(2), Data(3).Substring(0, Data(3).IndexOf(";")))
+            ' A value keeps its own commas: only the commas before it split the pair.
+            Set_JnlRecord.Invoke(Data(2), SubData(0).Split(New Char() {","c}, 4)(3))
 
             For i As Integer = 1 To SubData.Length - 1
-                Dim SubSetData() = SubData(i).Split(",")
+                Dim SubSetData() = SubData(i).Split(New Char() {","c}, 2)
                 Set_JnlRecord.Invoke(SubSetData(0), SubSetData(1))
             Next
 
@@ -137,7 +138,7 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
         For Each type As String In DataTypes
             If Left(Value, type.Length) = type Then
                 If type = "TX:" Then
-                    type = type.Replace("'", "")
+                    Value = Value.Replace("'", "")
                 End If
                 Value = Value.Substring(type.Length)
                 Exit For

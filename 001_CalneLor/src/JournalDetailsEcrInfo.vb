@@ -30,7 +30,8 @@ Public Class JournalDetailsEcrInfo
             Case 1, 2, 8, 9, 10, 11, 36, 37, 38
                 ' The report number in the value selects the text that replaces the field number.
                 If Val(KIField) = 5 Then KIField = jnlInfo.EcrInfoReports(Val(KIValue))
-                If Val(KIField) = 6 Then KIField = "Berichtsebene: "
+                ' Modes 8 and 9 give field 6 the result labels below.
+                If Val(KIField) = 6 And Val(KIMode) <> 8 And Val(KIMode) <> 9 Then KIField = "Berichtsebene: "
                 If Val(KIField) = 7 Then KIField = "Netzadresse: "
                 If Val(KIField) = 8 Then KIField = "Z-Zähler: "
                 If Val(KIMode) = 8 Then 'SDB-Beitrag 3222

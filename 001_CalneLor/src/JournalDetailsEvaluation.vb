@@ -584,10 +584,9 @@ Public Class JournalDetailsEvaluation
                 If Val(FieldNr) = 17 Then FieldNr = "Chronologie wurde entfernt:"
 
             Case 36, 43, 50, 81, 92, 93, 114
-                ' And binds more tightly than Or. The condition is therefore record 92 for any
-                ' field, or record 93 with a field above 2. Inside the block, RecordNr is already
-                ' replaced by its label.
-                If Val(RecordNr) = 92 Or Val(RecordNr) = 93 And Val(FieldNr) > 2 Then
+                ' Records 92 and 93 pass fields above 2 to the ECR info first. Field 1 stays out of
+                ' this block, so its type lookup below still sees the numeric record code.
+                If (Val(RecordNr) = 92 Or Val(RecordNr) = 93) And Val(FieldNr) > 2 Then
                     RecordNr = "Kasseninfo"
                     Dim e As New JournalDetailsEcrInfo
                     e.Kasseninfo(q, FieldNr, Value)
@@ -628,9 +627,7 @@ Public Class JournalDetailsEvaluation
 
             Case 44, 117
                 If Val(RecordNr) = 44 Then RecordNr = "Drucker"
-                ' This branch selects on 44 and 117. Here 117 only receives field labels, not a
-                ' record label.
-                If Val(RecordNr) = 75 Then RecordNr = "Drucker für den späteren Bon"
+                If Val(RecordNr) = 117 Then RecordNr = "Drucker für den späteren Bon"
 
                 If Val(FieldNr) = 1 Then FieldNr = "Beteiligte Drucker (Bitset):"
                 If Val(FieldNr) = 2 Then FieldNr = "Für den Druck zu verwendenden Bontyp:"
@@ -930,7 +927,7 @@ Public Class JournalDetailsEvaluation
                 If Val(FieldNr) = 2 Then FieldNr = "Transaction no.:"
                 If Val(FieldNr) = 3 Then FieldNr = "Signature counter:"
                 If Val(FieldNr) = 4 Then
-                    FieldNr = "Transaction failed"
+                    FieldNr = "Transaction failed: "
                     If Val(Value) = 0 Then FieldNr &= "Transaction not failed"
                     If Val(Value) = 1 Then FieldNr &= "Transaction failed"
                 End If
@@ -970,20 +967,20 @@ Public Class JournalDetailsEvaluation
                 If Val(FieldNr) = 1 Then FieldNr = "Master data no.:"
                 If Val(FieldNr) = 2 Then FieldNr = "Value:"
                 If Val(FieldNr) = 3 Then
-                    FieldNr = "Type"
+                    FieldNr = "Type: "
                     If Val(Value) = 0 Then FieldNr &= "Multi-purpose voucher"
                     If Val(Value) = 1 Then FieldNr &= "Single-purpose voucher"
                 End If
                 If Val(FieldNr) = 4 Then FieldNr = "Tax rate:"
                 If Val(FieldNr) = 5 Then FieldNr = "UUId:"
                 If Val(FieldNr) = 6 Then
-                    FieldNr = "Correction"
+                    FieldNr = "Correction: "
                     If Val(Value) = 0 Then FieldNr &= "No correction"
                     If Val(Value) = 1 Then FieldNr &= "Correction"
                 End If
                 If Val(FieldNr) = 7 Then FieldNr = "void type:"
                 If Val(FieldNr) = 8 Then
-                    FieldNr = "Automatically generated"
+                    FieldNr = "Automatically generated: "
                     If Val(Value) = 0 Then FieldNr &= "Not automatically generated"
                     If Val(Value) = 1 Then FieldNr &= "Automatically generated"
                 End If
@@ -1023,7 +1020,7 @@ Public Class JournalDetailsEvaluation
             Case 147
                 RecordNr = "Weight"
                 If Val(FieldNr) = 1 Then
-                    FieldNr = "Type"
+                    FieldNr = "Type: "
                     If Val(Value) = 1 Then FieldNr &= "Gram"
                 End If
                 If Val(FieldNr) = 2 Then FieldNr = "Value:"

@@ -81,48 +81,50 @@ Public Class JournalFile
         ReadLine = ""
         Dim RowReport As New ReportData
         Dim RowJournal As New JournalData        'hier eventuell Fehler, weil falsch erzeugt (nur hier mit New erzeugen)
-        Do
-            ' Counter is raised before the read, so it holds the 1-based number of ReadLine. After
-            ' the loop it is one more than the line count, because the final Nothing read also
-            ' counts.
-            Counter += 1
-            ReadLine = FileReader.ReadLine
-            If Not ReadLine Is Nothing Then
-                ReportNo = GetReportNo(ReadLine)
-                m_SourceFile.Add(ReadLine)
+        Using FileReader
+            Do
+                ' Counter is raised before the read, so it holds the 1-based number of ReadLine. After
+                ' the loop it is one more than the line count, because the final Nothing read also
+                ' counts.
+                Counter += 1
+                ReadLine = FileReader.ReadLine
+                If Not ReadLine Is Nothing Then
+                    ReportNo = GetReportNo(ReadLine)
+                    m_SourceFile.Add(ReadLine)
 
-                Select Case ReportNo
-                    Case 0
-                        Dim swVpos As String = ";6,"
-                        Dim swVposIdx As Integer = ReadLine.IndexOf(swVpos)
-                        ' Worked example: in "0,x;6,ab;" the marker ";6," is found at 3, the value
-                        ' starts at 6 and ends before the ';' at 8, giving "ab". A marker at index
-                        ' 0 or 1 is ignored.
-                        If swVposIdx > 1 Then
-                            Dim FieldEnd As Integer = ReadLine.IndexOf(";", swVposIdx + 1)
-                            m_VposVersion = ReadLine.Substring(swVposIdx + swVpos.Length, FieldEnd - swVposIdx - swVpos.Length)
-                        End If
-                        ' For record 0, pending journal records are flushed first; the line then
-                        ' goes to both the journal and the report handler.
-                        RowJournal.HandleLastJnlRecords(True)
-                        RowJournal.HandleJournalLine(ReadLine, Counter, ReportNo)
-                        RowReport.HandleReportLine(ReadLine, Counter, ReportNo)
-                    Case 1, 2, 4, 6, 25
-                        RowReport.HandleReportLine(ReadLine, Counter, ReportNo)
-                    Case 10
-                        RowJournal.HandleJournalLine(ReadLine, Counter, ReportNo)
-                    ' Records 3, 5, 7, 8, 9 and any unlisted number, including -1, are kept only
-                    ' in SourceFile.
-                    Case 3
-                    Case 5
-                    Case 7
-                    Case 8
-                    Case 9
-                End Select
-            End If
-        Loop While Not ReadLine Is Nothing
+                    Select Case ReportNo
+                        Case 0
+                            Dim swVpos As String = ";6,"
+                            Dim swVposIdx As Integer = ReadLine.IndexOf(swVpos)
+                            ' Worked example: in "0,x;6,ab;" the marker ";6," is found at 3, the value
+                            ' starts at 6 and ends before the ';' at 8, giving "ab". A marker at index
+                            ' 0 or 1 is ignored. A version in the last field ends with the line.
+                            If swVposIdx > 1 Then
+                                Dim FieldEnd As Integer = ReadLine.IndexOf(";", swVposIdx + 1)
+                                If FieldEnd < 0 Then FieldEnd = ReadLine.Length
+                                m_VposVersion = ReadLine.Substring(swVposIdx + swVpos.Length, FieldEnd - swVposIdx - swVpos.Length)
+                            End If
+                            ' For record 0, pending journal records are flushed first; the line then
+                            ' goes to both the journal and the report handler.
+                            RowJournal.HandleLastJnlRecords(True)
+                            RowJournal.HandleJournalLine(ReadLine, Counter, ReportNo)
+                            RowReport.HandleReportLine(ReadLine, Counter, ReportNo)
+                        Case 1, 2, 4, 6, 25
+                            RowReport.HandleReportLine(ReadLine, Counter, ReportNo)
+                        Case 10
+                            RowJournal.HandleJournalLine(ReadLine, Counter, ReportNo)
+                        ' Records 3, 5, 7, 8, 9 and any unlisted number, including -1, are kept only
+                        ' in SourceFile.
+                        Case 3
+                        Case 5
+                        Case 7
+                        Case 8
+                        Case 9
+                    End Select
+                End If
+            Loop While Not ReadLine Is Nothing
+        End Using
 
-        FileReader.Close()
         ' Flushes the records still pending at end of file. The journal must be finished before
         ' its amount is handed to the report.
         RowJournal.HandleLastJnlRecords(True)

@@ -271,15 +271,15 @@ Public Class ReportData
 
 
         ' For "1,7,3,VA:5/2.50;4,VA:1/1.00", field 3 gets "VA:5/2.50" and field 4 gets
-        ' "VA:1/1.00". The fourth comma field must contain a ';'.
+        ' "VA:1/1.00". A value keeps its own commas.
         If Temp.Length > 4 Then
             Dim TempPlus() As String = Line.Split(";")
-            WriteData.Invoke(Temp(2), Temp(3).Substring(0, Temp(3).IndexOf(";")))
+            WriteData.Invoke(Temp(2), TempPlus(0).Split(New Char() {","c}, 4)(3))
             Dim TempValue() As String
 
 
             For i = 1 To TempPlus.Length - 1
-                TempValue = TempPlus(i).Split(",")
+                TempValue = TempPlus(i).Split(New Char() {","c}, 2)
                 WriteData.Invoke(TempValue(0), TempValue(1))
             Next
         Else
@@ -304,7 +304,7 @@ Public Class ReportData
             Return RepVal
         End If
         Dim Temp As String() = Split(RepVal, "/")
-        Return RepVal
+        Return Temp(0)
     End Function
 
     ''' <summary>

@@ -271,8 +271,9 @@ Public Class XML_Functions
         Dim iniFileSettings As New MsgUpdateFileStructure
         Try
             Dim deserializer = New XmlSerializer(GetType(MsgUpdateFileStructure))
-            Dim textReader = New StreamReader(fileName)
-            iniFileSettings = CType(deserializer.Deserialize(textReader), MsgUpdateFileStructure)
+            Using textReader = New StreamReader(fileName)
+                iniFileSettings = CType(deserializer.Deserialize(textReader), MsgUpdateFileStructure)
+            End Using
             Return iniFileSettings
 
         Catch ex As Exception

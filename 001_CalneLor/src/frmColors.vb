@@ -73,7 +73,8 @@ Public Class frmColors
 
     Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
         Dim iX As Integer
-        If e.ColumnIndex = 1 Then
+        ' The header cell (row -1) has no colour to change.
+        If e.ColumnIndex = 1 And e.RowIndex > -1 Then
             iX = e.RowIndex
             '==============================================================================================
             ' Color must set here also as "BackColor"

@@ -107,6 +107,7 @@ Public Class frmFilter
         kx.ForeColor = Drawing.Color.DarkBlue
         kx.Text = str
         Dim rtf As String = kx.Rtf
+        kx.Dispose()
         RichTextBox1.SelectedRtf = rtf
         RichTextBox1.ForeColor = Drawing.Color.Black
     End Sub
@@ -120,6 +121,7 @@ Public Class frmFilter
         kx.ForeColor = Drawing.Color.DarkRed
         kx.Text = str
         Dim rtf As String = kx.Rtf
+        kx.Dispose()
         RichTextBox1.SelectedRtf = rtf
         RichTextBox1.ForeColor = Drawing.Color.Black
     End Sub
@@ -179,7 +181,12 @@ Public Class frmFilter
 
         If cdlSave.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Saved with OLE objects stripped; loading reads the file back as RichText.
-            RichTextBox1.SaveFile(cdlSave.FileName, RichTextBoxStreamType.RichNoOleObjs)
+            Try
+                RichTextBox1.SaveFile(cdlSave.FileName, RichTextBoxStreamType.RichNoOleObjs)
+            Catch rtfexpression As Exception
+                MsgBox(rtfexpression.Message, MsgBoxStyle.Critical)
+                Return False
+            End Try
             m_rTextSaved = True
             Return True
         End If
@@ -253,7 +260,11 @@ Public Class frmFilter
         ' Only paths containing ".jf", in any case, are loaded; other drops are ignored.
         If str.Contains(".jf") = True Then
 
-            RichTextBox1.LoadFile(str, RichTextBoxStreamType.RichText)
+            Try
+                RichTextBox1.LoadFile(str, RichTextBoxStreamType.RichText)
+            Catch rtfexpression As Exception
+                MsgBox(rtfexpression.Message, MsgBoxStyle.Critical)
+            End Try
         Else
             'Wrong FileType
         End If
@@ -274,7 +285,11 @@ Public Class frmFilter
         Dim str As String = MyFile.ToLower
         If str.Contains(".jf") = True Then
 
-            RichTextBox1.LoadFile(str, RichTextBoxStreamType.RichText)
+            Try
+                RichTextBox1.LoadFile(str, RichTextBoxStreamType.RichText)
+            Catch rtfexpression As Exception
+                MsgBox(rtfexpression.Message, MsgBoxStyle.Critical)
+            End Try
         Else
             'Wrong FileType
         End If
@@ -303,6 +318,7 @@ Public Class frmFilter
             kx.ForeColor = Drawing.Color.DarkOliveGreen
             kx.Text = "''"
             Dim rtf As String = kx.Rtf
+            kx.Dispose()
             RichTextBox1.SelectedRtf = rtf
             RichTextBox1.SelectionStart = selStart + 1
             e.Handled = True
@@ -327,6 +343,7 @@ Public Class frmFilter
             kx.ForeColor = Drawing.Color.Black
             kx.Text = vbNewLine
             Dim rtf As String = kx.Rtf
+            kx.Dispose()
             RichTextBox1.SelectedRtf = rtf
             RichTextBox1.SelectionStart = selStart + 1
             e.Handled = True

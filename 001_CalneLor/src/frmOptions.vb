@@ -7,8 +7,9 @@ Public Class frmOptions
 
     ''' <summary>
     ''' Runs after the dialog closes, including when Escape closes it, so every way out saves the
-    ''' settings. The column layout is pushed to open journal windows only when the reset button or
-    ''' a selection change in the visible-columns list has set the flag.
+    ''' settings. The column layout is pushed to open journal windows only when the reset button, a
+    ''' selection change in the visible-columns list or its select, unselect and invert buttons
+    ''' have set the flag.
     ''' </summary>
     Private Sub frmOptions_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         SaveSettings()
@@ -263,6 +264,7 @@ Public Class frmOptions
                 .SetItemChecked(i, True)
             Next
         End With
+        windowdatagridWiewSettingsChanged = True
     End Sub
 
     Private Sub btnVisibleColumnsUnselectAll_Click(sender As System.Object, e As System.EventArgs) Handles btnVisibleColumnsUnselectAll.Click
@@ -271,6 +273,7 @@ Public Class frmOptions
                 .SetItemChecked(i, False)
             Next
         End With
+        windowdatagridWiewSettingsChanged = True
     End Sub
 
     Private Sub btnVisibleColumnsInvert_Click(sender As System.Object, e As System.EventArgs) Handles btnVisibleColumnsInvert.Click
@@ -279,6 +282,7 @@ Public Class frmOptions
                 .SetItemChecked(i, Not (.GetItemChecked(i)))
             Next
         End With
+        windowdatagridWiewSettingsChanged = True
     End Sub
 
     Private Sub MenuStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles MenuStrip1.ItemClicked

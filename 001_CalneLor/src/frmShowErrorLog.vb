@@ -211,6 +211,8 @@ Public Class frmShowErrorLog
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            clnt.Dispose()
         End Try
     End Function
 
@@ -265,11 +267,10 @@ Public Class frmShowErrorLog
 
 
         msgContent.body.Add(msgBody)
-        ' Drops the last character of message, so message must hold at least one character. For
-        ' example, "-----" plus a line feed is cut to "" at the start and makes this throw.
+        ' Drops the last character of message; an empty message gives an empty snippet.
         msgBody = New AcBody With {
             .type = "CodeBlock",
-            .codeSnippet = message.Substring(0, message.Length - 1),
+            .codeSnippet = message.Substring(0, Math.Max(message.Length - 1, 0)),
             .language = "PlainText"
         }
 
@@ -344,6 +345,8 @@ Public Class frmShowErrorLog
             Return True
         Catch ex As Exception
             Return False
+        Finally
+            clnt.Dispose()
         End Try
     End Function
 

@@ -211,7 +211,8 @@ Public Class frmShowJournalDetails
         If e.RowIndex < 0 Then Exit Sub
 
         'Den ausgewählten Eintrag (Vorgabe) in der RawTabelle finden 
-        Me.DataGridViewDetailsRaw.CurrentCell = Me.DataGridViewDetailsRaw.Item(e.ColumnIndex, e.RowIndex)
+        ' A double click on the row header (column -1) goes to the row's first cell.
+        Me.DataGridViewDetailsRaw.CurrentCell = Me.DataGridViewDetailsRaw.Item(Math.Max(e.ColumnIndex, 0), e.RowIndex)
 
         'Zum TabControlElement "Details raw" springen 
         Me.TabControl1.SelectTab("TabDetailsRaw")
@@ -255,12 +256,15 @@ Public Class frmShowJournalDetails
                     Dim text As String = .Lines(row) ' "Line 1"
                     ' The line is expected to start with a three-character prefix such as "10,".
                     ' The text from there up to the next comma is taken as the data set, so
-                    ' "10,123,12003,ABC" gives "123". A comma must follow index 3.
+                    ' "10,123,12003,ABC" gives "123". A line without a comma after index 3 selects
+                    ' nothing.
                     Dim searchStart As Integer = 3
-                    Dim searchText As String = text.Substring(searchStart, text.IndexOf(",", searchStart) - searchStart)
+                    If text.IndexOf(",", Math.Min(searchStart, text.Length)) > -1 Then
+                        Dim searchText As String = text.Substring(searchStart, text.IndexOf(",", searchStart) - searchStart)
 
-                    ' Jumps to the first details row whose Data set equals the extracted text.
-                    SelectDataGridCell(Me.DataGridViewDetails, "Data set", searchText)
+                        ' Jumps to the first details row whose Data set equals the extracted text.
+                        SelectDataGridCell(Me.DataGridViewDetails, "Data set", searchText)
+                    End If
                 End With
 
                 'Auf die Registerkarte "Details" wechseln 

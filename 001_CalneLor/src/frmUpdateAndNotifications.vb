@@ -52,7 +52,9 @@ Public Class frmUpdateAndNotifications
             Process.Start(myUpdateInfo.downloadFileAndPath)
 
         Catch ex As Exception
-
+            ' Without a started update the program stays open.
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
         End Try
 
         Application.Exit()

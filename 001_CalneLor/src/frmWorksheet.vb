@@ -102,7 +102,8 @@ Public Class frmWorksheet
                 Exit Sub
             End If
         Catch ex As Exception
-
+            ' Text that cannot be decoded opens no pad either.
+            Exit Sub
         End Try
 
         Dim frm As New frmWorksheet()

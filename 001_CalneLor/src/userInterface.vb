@@ -265,9 +265,9 @@ Public Class userInterface
         If appL Is Nothing Then
             result = False
         Else
-            Dim wkbs As Microsoft.Office.Interop.Excel.Workbooks = appL.Workbooks
+            Dim wkbs As Object = appL.Workbooks
             If Not WorkbookName = "" Then
-                wkbs = CType(appL.Workbooks(WorkbookName), Microsoft.Office.Interop.Excel.Workbooks)
+                wkbs = appL.Workbooks(WorkbookName)
             End If
 
             ' A new workbook is always added and the data goes to its first sheet, so open

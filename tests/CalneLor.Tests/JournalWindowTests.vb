@@ -52,6 +52,13 @@ Public Class JournalWindowTests
         Return found
     End Function
 
+    ''' <summary>
+    ''' Raises a control's event as Windows Forms does, through its protected On... method.
+    ''' </summary>
+    Friend Shared Sub Raise(control As Control, onEvent As String, args As EventArgs)
+        control.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(control, {args})
+    End Sub
+
     Private Shared Function LastReport() As frmReport
         Return CalneLor.My.MyProject.Forms.frmMain.MdiChildren.OfType(Of frmReport).Last()
     End Function
@@ -102,7 +109,23 @@ Public Class JournalWindowTests
         Assert.StartsWith("10,1,61001,", details.RichTextBox1.Text)
         Assert.EndsWith("11006,NR:3", details.RichTextBox1.Text.TrimEnd())
         Assert.Equal(Journal, details.FileName)
+
+        ' Ctrl+Enter on a short line the user typed finds no data set.
+        details.RichTextBox1.AppendText(vbLf & "10")
+        details.RichTextBox1.SelectionStart = details.RichTextBox1.TextLength
+        Raise(details.RichTextBox1, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Enter))
         frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DetailsLabelEcrInfoFieldsByTheirTypeAndKeepTextsWithCommas()
+        Dim details As New JournalDetails
+        details.SplitJournalLine("10,13,92001,NR:8;92006,NR:1")
+        details.SplitJournalLine("10,14,82002,TX:Frau Müller, Nord")
+        details.HandleLastJnlRecords()
+
+        Assert.Equal({"Typ: Report|8", "Ergebnis: Druck abgebrochen|1", "", "Daten:|Frau Müller, Nord"},
+                     details.t.Rows.Cast(Of DataRow).Select(Function(r) If(r("Field").ToString = "", "", r("Field") & "|" & r("Value"))))
     End Sub
 
     <Fact>
@@ -117,6 +140,19 @@ Public Class JournalWindowTests
         Dim lines = File.ReadAllLines(Journal)
         Assert.Equal(lines(0) & vbLf & String.Join(vbLf, lines.Skip(8).Take(5)) & vbLf, text.RichTextBox1.Text.Replace(vbCr, ""))
         Assert.Equal("1", text.LineStartNo)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ImportReadsHeadersWithTheVersionLastOrAClosingSemicolonAndTextsWithCommas()
+        Dim lines = File.ReadAllLines(Journal).Take(13).ToArray
+        Dim headers As String = Path.Combine(Path.GetTempPath(), "header_ends.txt")
+        File.WriteAllLines(headers, {"0,0,1,ASCII;10,1;11,Kasse 1;22,14.12.26;23,08:00:00;6,7.20.1"}.Concat(lines.Skip(1)).Concat({lines(0) & ";", "10,14,82002,TX:Frau Müller, Nord;82003,NR:1"}).Concat(lines.Skip(1)))
+        Dim frm As frmJournal = Nothing
+
+        Assert.Null(Dialog(Of Form)(Sub() frm = Open(headers), MessageBox))
+        Assert.StartsWith("Rows: 6 ", frm.ToolStripStatusLabel1.Text)
+        Assert.Equal({"1", "1"}, {frm.DataGridView1.Rows(0).Cells("ECR no").Value.ToString, frm.DataGridView1.Rows(3).Cells("ECR no").Value.ToString})
         frm.Close()
     End Sub
 
@@ -157,6 +193,15 @@ Public Class JournalWindowTests
 
         filter.MenuBtnReset.PerformClick()
         Assert.Equal(3, frm.DataGridView1.RowCount)
+
+        ' A saved filter dropped on the window loads; a folder named like one says it cannot.
+        Dim saved As String = Path.Combine(Path.GetTempPath(), "Saved Filter.jf")
+        filter.RichTextBox1.SaveFile(saved, RichTextBoxStreamType.RichNoOleObjs)
+        filter.RichTextBox1.Text = ""
+        Raise(filter, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {saved}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Assert.Equal("[Receipt number] =", filter.RichTextBox1.Text.TrimEnd())
+        Dim notAFilter As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "old.jf")).FullName
+        Assert.NotNull(Dialog(Of Form)(Sub() Raise(filter.RichTextBox1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {notAFilter}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)), MessageBox))
         filter.Close()
         frm.Close()
     End Sub

@@ -61,6 +61,19 @@ Public Class MainToolsTests
         Dim table = CType(result.DataGridView1.DataSource, DataTable)
         Assert.Equal("SQLite Query", result.Text)
         Assert.Equal({"4712", "4711"}, table.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+
+        ' Decimals are stored as numbers and texts as they are.
+        Dim amounts As New DataTable
+        amounts.Columns.Add("text")
+        amounts.Columns.Add("amount", GetType(Decimal))
+        amounts.Rows.Add("Müller's", 2.5D)
+        amounts.Rows.Add("", 1.25D)
+        Assert.True(New SQLite_Functions().WriteTable("report_amounts", amounts))
+        Assert.Equal({"Müller's|3,75"}, New SQLite_Functions().ReadTable("SELECT MAX(text), SUM(amount) FROM report_amounts").Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)))
+
+        ' The default database is created where it is read.
+        Assert.True(New SQLite_Functions().CreateDB())
+        Assert.Empty(New SQLite_Functions().ReadFullTable("journal").Rows)
     End Sub
 
 End Class

@@ -54,6 +54,17 @@ Public Class TeamsTests
             Assert.Equal("6.1.2T", card.SelectToken("body[2].facts[0].value").ToString())
             Assert.StartsWith("RecNo = 12" & vbLf & "1 = 4711", card.SelectToken("actions[1].card.body[0].codeSnippet").ToString())
         End Using
+
+        ' An error text that is only the missing-key message leaves an empty card text.
+        Using listener = Listen(bodies), answers As New ModalAnswers(ModalAnswers.Press(DialogResult.OK))
+            Dim log = ShowErrorLog("6.1.2T")
+            log.rTxtErrors.Text = "Der angegebene Schlüssel war nicht im Wörterbuch angegeben." & vbLf
+            log.MenuPostInMSTeams.PerformClick()
+            log.Close()
+
+            Assert.Equal({"The message was successfully posted in MS-Teams."}, answers.Texts)
+            Assert.Equal(Cursors.Default, Global.CalneLor.My.MyProject.Forms.frmMain.Cursor)
+        End Using
     End Sub
 
     <Fact>
