@@ -13,7 +13,7 @@ Public Class TableInfo
     ''' </summary>
     Public Sub New(ByVal TableNo As Integer)
         Select Case TableNo
-            Case 49, 529, 1089
+            Case VppWrapper.TableName.tblJournal, VppWrapper.TableName.tblJournalInNet, VppWrapper.TableName.tblEventJournal
                 FieldNames.AddRange({"901", "902", "Record"})
                 For intField As Integer = 1 To 20
                     FieldNames.Add("Column_" & intField)

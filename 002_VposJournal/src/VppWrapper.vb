@@ -6,8 +6,7 @@ Public Class VppWrapper
 #Region "TableTypes/LanguageTypes"
 
     ''' <summary>
-    ''' Passed as VPP table numbers. In decimal they are 49, 529 and 1089, the values LoadTableData
-    ''' checks.
+    ''' Passed as VPP table numbers. In decimal they are 49, 529 and 1089.
     ''' </summary>
     Public Enum TableName
         tblJournal = &H31
@@ -97,11 +96,11 @@ Public Class VppWrapper
         ' The length is passed so VPP knows the buffer capacity. The result is read up to the
         ' first null.
         Dim strVersion As String = Space(256)
-        Dim strLength As Integer = Len(strVersion)
-        Dim intPointer As IntPtr = Marshal.StringToHGlobalAnsi(strVersion)
-        VPP_Functions.GetDrvVersionStr(intPointer, strLength)
-        Dim strVppVersion As String = Marshal.PtrToStringAnsi(intPointer)
-        Marshal.FreeHGlobal(intPointer)
+        Dim intLength As Integer = Len(strVersion)
+        Dim objStringPointer As IntPtr = Marshal.StringToHGlobalAnsi(strVersion)
+        VPP_Functions.GetDrvVersionStr(objStringPointer, intLength)
+        Dim strVppVersion As String = Marshal.PtrToStringAnsi(objStringPointer)
+        Marshal.FreeHGlobal(objStringPointer)
         Return strVppVersion
     End Function
 
@@ -121,11 +120,11 @@ Public Class VppWrapper
         Dim objSeekPointer As IntPtr = Marshal.StringToHGlobalAnsi(strSeekText)
         Dim intFindMode As Integer
 
-        Dim intBuffLen, ModuleCount, intMaxFlds, intFldNum, intFldType, OpType, intRecLen, intMaxRecs, intOffset, intSeekLen, intType2, intMaxFlds2, intTotalLen As Integer
+        Dim intBuffLen, intUsedRecs, intMaxFlds, intFldNum, intFldType, OpType, intRecLen, intMaxRecs, intOffset, intSeekLen, intType2, intMaxFlds2, intTotalLen As Integer
 
         'The following variables acquire pointers offering space for the correct data types for each VPP call. 
         Dim objBuffPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intBuffLen))
-        Dim objUsedRecsPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(ModuleCount))
+        Dim objUsedRecsPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intUsedRecs))
         Dim objMaxFldsPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intMaxFlds))
         Dim objFldNumPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intFldNum))
         Dim objTypePtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intFldType))
@@ -133,19 +132,18 @@ Public Class VppWrapper
         Dim objLenPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intRecLen))
         Dim objMaxRecsPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intMaxRecs))
         Dim objOffsetPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intOffset))
-        Dim objStepPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intSeekLen))
+        Dim objSeekLenPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intSeekLen))
         Dim objTypePtr2 As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intType2))
         Dim objMaxFldsPtr2 As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intMaxFlds2))
         Dim objTotalLenPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intTotalLen))
 
 
         'The following variables are used to store the return values of the relevant VPP calls.
-        Dim Res As Integer, StringValue As String, FormatData As String
-        Dim OpTypeBin As String
+        Dim Res As Integer, StringValue As String, strPadding As String
 
         Dim intCounter As Integer
         Dim intCounter2 As Integer
-        Dim strTemp As String
+        Dim strRecordKey As String
         Dim tempTable As New DataTable
 
         Try
@@ -162,35 +160,34 @@ Public Class VppWrapper
             Marshal.FreeHGlobal(objSeekPointer)
             objSeekPointer = Marshal.StringToHGlobalAnsi(New String(Chr(0), intSeekLen))
 
-            'enter the table of alarms
+            'enter the table
             Res = VPP_Functions.TableEnter(TableNo)
 
             'find 1. category record and get the content
             Res = VPP_Functions.TableFindRecResult(PlaneNo, objSeekPointer, intSeekLen, intFindMode)
-            strTemp = Marshal.PtrToStringAnsi(objSeekPointer)
-            ' Same padding as in the loop below. strTemp keeps the unpadded key for the "Rec.
+            strRecordKey = Marshal.PtrToStringAnsi(objSeekPointer)
+            ' Same padding as in the loop below. strRecordKey keeps the unpadded key for the "Rec.
             ' Pos." column.
-            FormatData = StrDup(intSeekLen - Len(strTemp), Chr(0))
-            strSeekText = strTemp & FormatData
+            strPadding = StrDup(intSeekLen - Len(strRecordKey), Chr(0))
+            strSeekText = strRecordKey & strPadding
             Marshal.FreeHGlobal(objSeekPointer)
             objSeekPointer = Marshal.StringToHGlobalAnsi(strSeekText)
 
             'Load table infos
             Res = VPP_Functions.TableGetPlaneProperties(PlaneNo, objUsedRecsPtr) 'get max. used recs
             Res = VPP_Functions.TableGetRecordProperties(PlaneNo, objSeekPointer, objMaxFldsPtr) 'get max. fields
-            Res = VPP_Functions.TableGetProperties2(objLenPtr, objMaxRecsPtr, objOffsetPtr, objStepPtr, objTypePtr2, objMaxFldsPtr2, objTotalLenPtr, objKeyPtr) 'get max.recs
+            Res = VPP_Functions.TableGetProperties2(objLenPtr, objMaxRecsPtr, objOffsetPtr, objSeekLenPtr, objTypePtr2, objMaxFldsPtr2, objTotalLenPtr, objKeyPtr) 'get max.recs
 
-            ModuleCount = Marshal.ReadInt32(objUsedRecsPtr) 'fill in our results 
+            intUsedRecs = Marshal.ReadInt32(objUsedRecsPtr) 'fill in our results 
             intMaxFlds = Marshal.ReadInt32(objMaxFldsPtr)
             intMaxRecs = Marshal.ReadInt32(objMaxRecsPtr)
             OpType = Marshal.ReadInt32(objKeyPtr)
-            OpTypeBin = Convert.ToString(OpType, 2).PadLeft(5, "0")
 
             'add columns and rows
-            For intCounter = 1 To ModuleCount
+            For intCounter = 1 To intUsedRecs
                 ' Rows are created before the columns. Columns added later give these rows DBNull
                 ' until they are filled. The row count is the used-record count of the plane.
-                tempTable.Rows.Add() 'row for each module
+                tempTable.Rows.Add() 'row for each record
             Next
 
             Dim objTableInfo As New TableInfo(TableNo)
@@ -209,8 +206,8 @@ Public Class VppWrapper
                 Next
             End If
 
-            'loop the recads
-            For intCounter = 0 To (ModuleCount - 1)
+            'loop the records
+            For intCounter = 0 To (intUsedRecs - 1)
                 For intCounter2 = 0 To (intMaxFlds - 1)
                     'get data of record
                     If LoadAllData = False Then
@@ -240,10 +237,10 @@ Public Class VppWrapper
                                 StringValue = ConvVposStrToStr(StringValue)
                             End If
 
-                            ' These are the three TableName values in decimal. Field type 72 gets
+                            ' The three journal tables: field type 72 gets
                             ' the date/time conversion and type 68 the hex conversion. Both run
                             ' after the %-escape step, so they see escaped text.
-                            If TableNo = 49 Or TableNo = 529 Or TableNo = 1089 Then
+                            If TableNo = TableName.tblJournal Or TableNo = TableName.tblJournalInNet Or TableNo = TableName.tblEventJournal Then
                                 Res = VPP_Functions.TableGetFieldProperties(PlaneNo, objSeekPointer, If(LoadAllData, intCounter2 + 1, Val(objTableInfo.FieldNumbers(intCounter2))), objFldNumPtr, objTypePtr, objKeyPtr)
                                 intFldType = Marshal.ReadInt32(objTypePtr)
                                 If intFldType = 72 Then
@@ -259,7 +256,7 @@ Public Class VppWrapper
                         ' The record key is written with the first field only, and only when that
                         ' read succeeded.
                         If intCounter2 = 0 Then
-                            tempTable.Rows(intCounter).Item(intCounter2) = strTemp
+                            tempTable.Rows(intCounter).Item(intCounter2) = strRecordKey
                         End If
 
                         tempTable.Rows(intCounter).Item(intCounter2 + 1) = StringValue
@@ -272,24 +269,22 @@ Public Class VppWrapper
                 Res = VPP_Functions.TableFindRecResult(PlaneNo, objSeekPointer, intSeekLen, intFindMode)
                 ' Because the next key is read at the end of each pass, every row gets the key
                 ' found before its fields were read.
-                strTemp = Marshal.PtrToStringAnsi(objSeekPointer)
+                strRecordKey = Marshal.PtrToStringAnsi(objSeekPointer)
 
                 'if the string returned by the foregoing and next calls is not correctly aligned (<intSeekLen characters are returned), 
                 'the not assigned positions have to be filled with zeros for VPP to recall the string correctly.
-                FormatData = StrDup(intSeekLen - Len(strTemp), Chr(0))
-                strSeekText = strTemp & FormatData
+                strPadding = StrDup(intSeekLen - Len(strRecordKey), Chr(0))
+                strSeekText = strRecordKey & strPadding
                 Marshal.FreeHGlobal(objSeekPointer)
                 objSeekPointer = Marshal.StringToHGlobalAnsi(strSeekText)
             Next
             'Finally leaves the table and frees memory
-            Dim intType As Integer
-            intType = 2
-            ' Language id 2 (English in LanguageName) picks the name for the status text, e.g.
+            ' LanguageName.English picks the name for the status text, e.g.
             ' "Table: <name> (used: 12 / max: 100)".
-            Res = VPP_Functions.GetTableInfoName(TableNo, intType, objStringPointer, intLen)
+            Res = VPP_Functions.GetTableInfoName(TableNo, LanguageName.English, objStringPointer, intLen)
             StringValue = Marshal.PtrToStringAnsi(objStringPointer)
 
-            m_StatusText = "Table: " & StringValue & " (used: " & ModuleCount.ToString & " / max: " & intMaxRecs.ToString & ")"
+            m_StatusText = "Table: " & StringValue & " (used: " & intUsedRecs.ToString & " / max: " & intMaxRecs.ToString & ")"
             m_TableData = tempTable.Copy()
             Return True
         Catch ex As Exception
@@ -308,7 +303,7 @@ Public Class VppWrapper
             Marshal.FreeHGlobal(objLenPtr)
             Marshal.FreeHGlobal(objMaxRecsPtr)
             Marshal.FreeHGlobal(objOffsetPtr)
-            Marshal.FreeHGlobal(objStepPtr)
+            Marshal.FreeHGlobal(objSeekLenPtr)
             Marshal.FreeHGlobal(objTypePtr2)
             Marshal.FreeHGlobal(objMaxFldsPtr2)
             Marshal.FreeHGlobal(objTotalLenPtr)
@@ -347,14 +342,14 @@ Public Class VppWrapper
         Dim objDataLen As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intDataLen))
         Dim objMinValue As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intMinValue))
         Dim objMaxValue As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(intMaxValue))
-        Dim objSeekText_ As String = "0"
-        Dim objSeekPointer_ As IntPtr = Marshal.StringToHGlobalAnsi(objSeekText_)
+        Dim strSeekText As String = "0"
+        Dim objSeekPointer As IntPtr = Marshal.StringToHGlobalAnsi(strSeekText)
         Dim strText As String = Space(256)
         Dim objStringPointer As IntPtr = Marshal.StringToHGlobalAnsi(strText)
         Dim intLength As Integer = Len(strText)
         Dim strText2 As String = Space(256)
         Dim objStringPointer2 As IntPtr = Marshal.StringToHGlobalAnsi(strText2)
-        Dim intLength2 As Integer = Len(strText)
+        Dim intLength2 As Integer = Len(strText2)
 
         Try
             'Create a form
@@ -416,10 +411,10 @@ Public Class VppWrapper
 
                         tempTable.Rows.Add(keyName & strText)
 
-                        objSeekText_ = "1" '1 = msgSearchExactMatch
-                        Marshal.FreeHGlobal(objSeekPointer_)
-                        objSeekPointer_ = Marshal.StringToHGlobalAnsi(objSeekText_)
-                        Res = VPP_Functions.FormGetDataResult(intFormId, objSeekPointer_, intFldNo + 1, objStringPointer, intLength, objStringPointer2, intLength2)
+                        strSeekText = "1" '1 = msgSearchExactMatch
+                        Marshal.FreeHGlobal(objSeekPointer)
+                        objSeekPointer = Marshal.StringToHGlobalAnsi(strSeekText)
+                        Res = VPP_Functions.FormGetDataResult(intFormId, objSeekPointer, intFldNo + 1, objStringPointer, intLength, objStringPointer2, intLength2)
                         strText = Marshal.PtrToStringAnsi(objStringPointer)
                         strText2 = Marshal.PtrToStringAnsi(objStringPointer2)
 
@@ -452,18 +447,18 @@ Public Class VppWrapper
 
                     'loop records
                     ' The module writes the found key here, up to intMaxFlds characters.
-                    Marshal.FreeHGlobal(objSeekPointer_)
-                    objSeekPointer_ = Marshal.StringToHGlobalAnsi(objSeekText_.PadRight(intMaxFlds, Chr(0)))
+                    Marshal.FreeHGlobal(objSeekPointer)
+                    objSeekPointer = Marshal.StringToHGlobalAnsi(strSeekText.PadRight(intMaxFlds, Chr(0)))
                     For intRowNo = 0 To intMaxRecs - 1 'use intMaxRecs instead of intDataBuffLen
-                        Res = VPP_Functions.FormFindRecResult(intFormId, objSeekPointer_, intMaxFlds, layer)
+                        Res = VPP_Functions.FormFindRecResult(intFormId, objSeekPointer, intMaxFlds, layer)
                         ' FormFindRecResult reports a found record with 1. Only then is a row
                         ' added.
                         If Res = 1 Then
-                            objSeekText_ = Marshal.PtrToStringAnsi(objSeekPointer_)
+                            strSeekText = Marshal.PtrToStringAnsi(objSeekPointer)
                             tempTable.Rows.Add()
 
                             For intFldNo = 0 To intUsedRecs - 1 'use intUsedRecs instead of intMaxFlds
-                                Res = VPP_Functions.FormGetDataResult(intFormId, objSeekPointer_, intFldNo + 1, objStringPointer, intLength, objStringPointer2, intLength2)
+                                Res = VPP_Functions.FormGetDataResult(intFormId, objSeekPointer, intFldNo + 1, objStringPointer, intLength, objStringPointer2, intLength2)
                                 strText = Marshal.PtrToStringAnsi(objStringPointer)
                                 strText2 = Marshal.PtrToStringAnsi(objStringPointer2)
 
@@ -511,7 +506,7 @@ Public Class VppWrapper
             Marshal.FreeHGlobal(objDataLen)
             Marshal.FreeHGlobal(objMinValue)
             Marshal.FreeHGlobal(objMaxValue)
-            Marshal.FreeHGlobal(objSeekPointer_)
+            Marshal.FreeHGlobal(objSeekPointer)
             Marshal.FreeHGlobal(objStringPointer)
             Marshal.FreeHGlobal(objStringPointer2)
         End Try
@@ -595,8 +590,7 @@ Public Class VppWrapper
     ''' </summary>
     Private Function ConvJournalData() As String 'export in *.trn file format
         Try
-            Dim dtLoaded As New DataTable
-            dtLoaded = m_TableData.Copy()
+            Dim dtLoaded As DataTable = m_TableData.Copy()
             Dim listText As New List(Of String)
             Dim hdrString, fieldString, stringValue As String
             Dim hdrPos, stringCount, intCounter, intFirstDataFieldNo As Integer
@@ -622,7 +616,7 @@ Public Class VppWrapper
                 End If
 
                 'add addtl. data after '901' & '902' | junk without 901...
-                If value901 = "0" And value902 = "0" And Not CDbl(fieldString) = &H3D Then '&H3D = 61
+                If value901 = "0" And value902 = "0" And Not CDbl(fieldString) = 61 Then
                     ' A row with both 901 and 902 equal to "0" and a column-3 value other than 61
                     ' is a continuation: its "Column_1" text is appended to the previous output
                     ' line with no separator. That column must exist in the loaded table, and
@@ -674,7 +668,7 @@ Public Class VppWrapper
             Next
             Dim sb As New System.Text.StringBuilder
             For Each item In listText
-                sb.AppendLine(item.ToString)
+                sb.AppendLine(item)
             Next
             Return sb.ToString
         Catch ex As Exception
@@ -705,7 +699,7 @@ Public Class VppWrapper
     ''' </summary>
     Public Function InitVpp(Optional ByVal Size As Integer = 64) As Boolean 'initializes VPP for all modules with zero function call. Empty dump file is loaded. externe VPP-Dll bleibt im Ordnerr
         Dim intHwtype As Integer = 8 'HwType
-        Dim intLanguageIndex As Integer = 2 'LangID
+        Dim intLanguageIndex As Integer = LanguageName.English 'LangID
 
         Return InitVpp(Size, intHwtype, intLanguageIndex)
     End Function
@@ -851,7 +845,7 @@ Public Class VppWrapper
 
     Public Function GetTableName(ByVal TableNo As TableName, ByVal LanguageId As LanguageName) As String
         Dim Res As Integer
-        Dim Line As String = ""
+        Dim strName As String = ""
         Dim objStringPointer As IntPtr
         Dim strText As String
         Dim intLen As Integer
@@ -863,9 +857,9 @@ Public Class VppWrapper
 
         Res = VPP_Functions.GetTableInfoName(TableNo, LanguageId, objStringPointer, intLen)
         ' The buffer is read only when the result is above 1. Otherwise "" is returned.
-        If Res > 1 Then Line = Marshal.PtrToStringAnsi(objStringPointer)
+        If Res > 1 Then strName = Marshal.PtrToStringAnsi(objStringPointer)
         Marshal.FreeHGlobal(objStringPointer)
-        Return Line
+        Return strName
     End Function
 
     ''' <summary>
@@ -877,7 +871,7 @@ Public Class VppWrapper
         Dim result As Integer
         Dim objUsedRecsPtr As IntPtr = Marshal.AllocHGlobal(Marshal.SizeOf(result))
 
-        'enter the table of alarms
+        'enter the table
         Try
             intRes = VPP_Functions.TableEnter(TableNo)
             intRes = VPP_Functions.TableGetPlaneProperties(PlaneNo, objUsedRecsPtr) 'get max. used recs
