@@ -830,8 +830,7 @@ Public Class JournalData
 
         Catch ex As Exception
 
-            Dim Trace As New StackTrace(True)
-            Trace = New StackTrace(ex, True)
+            Dim Trace As New StackTrace(ex, True)
 
             m_StackTraceText += Trace.ToString & vbNewLine
 
