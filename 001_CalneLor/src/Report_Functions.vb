@@ -9,8 +9,8 @@ Public Class Report_Functions
     Public Function CreatePluComparison() As DataTable
 
         Dim sql = New SQLite_Functions
-        Dim RepFac As New DataTable
-        Dim JournalFac As New DataTable
+        Dim RepFac As DataTable
+        Dim JournalFac As DataTable
         Dim jnlRow As Boolean, i As Integer, y As Integer
         Dim without_col As List(Of String)
 
