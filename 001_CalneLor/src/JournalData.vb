@@ -325,9 +325,9 @@ Public Class JournalData
         ' header or record 61/75.
         Dim RowIndex As Integer = JournalTable.Rows.Count - 1
 
-        Dim SetValueInRecord As Action(Of Integer, String) = Sub(KeyValue, FieldValue)
-                                                                 If DicJnlRecords.ContainsKey(KeyValue) Then
-                                                                     JournalTable.Rows(RowIndex)(FieldValue) = DicJnlRecords(KeyValue)
+        Dim SetValueInRecord As Action(Of Integer, String) = Sub(FieldNo, ColumnName)
+                                                                 If DicJnlRecords.ContainsKey(FieldNo) Then
+                                                                     JournalTable.Rows(RowIndex)(ColumnName) = DicJnlRecords(FieldNo)
                                                                  End If
                                                              End Sub
 
