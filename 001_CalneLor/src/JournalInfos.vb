@@ -103,13 +103,13 @@ Public Class JournalInfos
     ''' value that cannot be converted ends the load with False. Rows added before that point stay
     ''' in the dictionary. The constructor ignores the result.
     ''' </summary>
-    Private Function CreateDictionary(name As Dictionary(Of Integer, String), FileName As String) As Boolean
+    Private Function CreateDictionary(Dic As Dictionary(Of Integer, String), FileName As String) As Boolean
 
         Try
             If Not xml.LoadXmlFile(xmlPath & FileName) Then MsgBox("File '" & FileName & "' not found!", MsgBoxStyle.Critical)
             Dim tab = xml.TableData
             For i = 0 To tab.Rows.Count - 1
-                name.Add(CInt(tab.Rows(i).Item(0)), CStr(tab.Rows(i).Item(1)))
+                Dic.Add(CInt(tab.Rows(i).Item(0)), CStr(tab.Rows(i).Item(1)))
             Next
             tab = Nothing
         Catch ex As Exception
@@ -122,7 +122,7 @@ Public Class JournalInfos
     ''' Writes the dictionary as Number/Name rows. TableName carries the record and field the table
     ''' describes. Row i is always the row just added, because the table starts empty.
     ''' </summary>
-    Private Function DictionaryToFile(name As Dictionary(Of Integer, String), FileName As String, TableName As String) As Boolean
+    Private Function DictionaryToFile(Dic As Dictionary(Of Integer, String), FileName As String, TableName As String) As Boolean
         Try
             Dim myTable As New DataTable
             Dim i As Integer = 0
@@ -131,7 +131,7 @@ Public Class JournalInfos
                 .Columns.Add("Number")
                 .Columns.Add("Name")
 
-                For Each item In name
+                For Each item In Dic
                     .Rows.Add()
                     .Rows.Item(i).Item(0) = item.Key.ToString
                     .Rows.Item(i).Item(1) = item.Value
