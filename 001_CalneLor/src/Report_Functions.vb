@@ -12,12 +12,12 @@ Public Class Report_Functions
         Dim RepFac As DataTable
         Dim JournalFac As DataTable
         Dim jnlRow As Boolean, i As Integer, y As Integer
-        Dim without_col As List(Of String)
+        Dim without_report As List(Of String)
 
         RepFac = sql.ReadTable("SELECT  dataset_no AS plu_number, SUM(value_1) AS plu_factor_reports FROM report_plus WHERE field_no > 0 AND field_no < 21 GROUP BY dataset_no")
         JournalFac = sql.ReadTable("SELECT plu_number, SUM(plu_factor) AS plu_factor_journal FROM journal_plus WHERE receipt_type = 3 AND plu_number <> 0 GROUP BY plu_number")
         RepFac.Columns.Add("plu_factor_journal")
-        without_col = New List(Of String)
+        without_report = New List(Of String)
 
         ' A journal PLU with no report row is remembered by its row index and appended afterwards
         ' with an empty report count. A report PLU with no journal sales keeps DBNull in the
@@ -31,10 +31,10 @@ Public Class Report_Functions
                 Else
                 End If
             Next
-            If jnlRow = False Then without_col.Add(CStr(i))
+            If jnlRow = False Then without_report.Add(CStr(i))
         Next
 
-        For Each myRowIdx As String In without_col
+        For Each myRowIdx As String In without_report
             RepFac.Rows.Add(JournalFac.Rows(CInt(myRowIdx)).Item("plu_number"), "", JournalFac.Rows(CInt(myRowIdx)).Item("plu_factor_journal"))
         Next
 
