@@ -1,12 +1,12 @@
 ''' <summary>
 ''' Turns the numeric record and field codes of one journal entry into readable labels, one field
-''' per call. The field q is shared between calls, so the fields of a record must arrive through the
+''' per call. The field TypeNr is shared between calls, so the fields of a record must arrive through the
 ''' same instance in journal order.
 ''' </summary>
 Public Class JournalDetailsEvaluation
     ''' <summary>
     ''' Lookup tables for the type texts of receipts, info receipts and ECR info records, indexed by
-    ''' the code held in q.
+    ''' the code held in TypeNr.
     ''' </summary>
     Dim jnlInfo As New JournalInfos()
     ''' <summary>
@@ -14,7 +14,7 @@ Public Class JournalDetailsEvaluation
     ''' ECR info field 1). Later fields of the same record pass it on to the helper classes. On a
     ''' fresh instance it is 0 until one of those fields has been seen.
     ''' </summary>
-    Dim q As Integer
+    Dim TypeNr As Integer
 
     ''' <summary>
     ''' All three arguments are ByRef and are rewritten in place, so the caller reads the labels
@@ -106,8 +106,8 @@ Public Class JournalDetailsEvaluation
                     ' later in the same record. Assigning the Double from Val to an Integer rounds
                     ' to the nearest even number ("2.5" gives 2, "3.5" gives 4). A value outside
                     ' the Integer range throws an OverflowException.
-                    q = Val(Value)
-                    FieldNr = "Bontyp: " & jnlInfo.ReceiptTypes(q)
+                    TypeNr = Val(Value)
+                    FieldNr = "Bontyp: " & jnlInfo.ReceiptTypes(TypeNr)
                 End If
                 If Val(FieldNr) = 7 Then FieldNr = "Chefbediener"
                 If Val(FieldNr) = 8 Then FieldNr = "Druck-Format-Shift"
@@ -184,15 +184,15 @@ Public Class JournalDetailsEvaluation
 
                 End If
 
-                ' The subtype depends on the receipt type stored in q by field 6. If field 6 has
-                ' not been seen through this instance, q holds the type of an earlier record, or 0
+                ' The subtype depends on the receipt type stored in TypeNr by field 6. If field 6 has
+                ' not been seen through this instance, TypeNr holds the type of an earlier record, or 0
                 ' on a fresh instance.
                 If Val(FieldNr) = 20 Then
                     Dim j As New JournalDetailsReceiptSubtype
                     ' FieldNr is passed while it still holds the field code. The prefix is added
                     ' only after the call, so whatever text the call leaves in FieldNr ends up
                     ' behind "Untertyp: ".
-                    j.BonInfo(q, FieldNr, Value)
+                    j.BonInfo(TypeNr, FieldNr, Value)
                     FieldNr = "Untertyp: " & FieldNr
                 End If
 
@@ -406,17 +406,17 @@ Public Class JournalDetailsEvaluation
 
             Case 18
                 RecordNr = "Info receipt"
-                ' The info receipt type from field 1 is kept in q for the later fields of the same
+                ' The info receipt type from field 1 is kept in TypeNr for the later fields of the same
                 ' record.
                 If Val(FieldNr) = 1 Then
-                    q = Val(Value)
-                    FieldNr = "Typ: " & jnlInfo.InfoReceiptTypes(q)
+                    TypeNr = Val(Value)
+                    FieldNr = "Typ: " & jnlInfo.InfoReceiptTypes(TypeNr)
                 End If
                 ' This runs for every field of record 18, including field 1 after it has been
-                ' relabelled. The helper receives the type stored in q together with the current
+                ' relabelled. The helper receives the type stored in TypeNr together with the current
                 ' FieldNr and Value.
                 Dim m As New JournalDetailsInfoReceipt
-                m.InfoRecord1(q, FieldNr, Value)
+                m.InfoRecord1(TypeNr, FieldNr, Value)
 
             Case 19, 74
                 If Val(RecordNr) = 19 Then RecordNr = "Preisänderung"
@@ -589,30 +589,30 @@ Public Class JournalDetailsEvaluation
                 If (Val(RecordNr) = 92 Or Val(RecordNr) = 93) And Val(FieldNr) > 2 Then
                     RecordNr = "Kasseninfo"
                     Dim e As New JournalDetailsEcrInfo
-                    e.Kasseninfo(q, FieldNr, Value)
+                    e.Kasseninfo(TypeNr, FieldNr, Value)
                 End If
 
-                ' Field 1 carries the ECR info type. It is stored in q so that fields above 4 of
+                ' Field 1 carries the ECR info type. It is stored in TypeNr so that fields above 4 of
                 ' the same record can be decoded. Each of the seven record codes has its own type
                 ' table.
                 If Val(FieldNr) = 1 Then
-                    q = Val(Value)
-                    If Val(RecordNr) = 36 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes1(q)
-                    If Val(RecordNr) = 43 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes2(q)
-                    If Val(RecordNr) = 50 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes3(q)
-                    If Val(RecordNr) = 81 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes4(q)
-                    If Val(RecordNr) = 92 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes5(q)
-                    If Val(RecordNr) = 93 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes6(q)
-                    If Val(RecordNr) = 114 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes7(q)
+                    TypeNr = Val(Value)
+                    If Val(RecordNr) = 36 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes1(TypeNr)
+                    If Val(RecordNr) = 43 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes2(TypeNr)
+                    If Val(RecordNr) = 50 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes3(TypeNr)
+                    If Val(RecordNr) = 81 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes4(TypeNr)
+                    If Val(RecordNr) = 92 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes5(TypeNr)
+                    If Val(RecordNr) = 93 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes6(TypeNr)
+                    If Val(RecordNr) = 114 Then FieldNr = "Typ: " & jnlInfo.EcrInfoTypes7(TypeNr)
                 End If
                 If Val(FieldNr) = 2 Then FieldNr = "Zeit: "
                 If Val(FieldNr) = 3 Then FieldNr = "Bediener: "
                 If Val(FieldNr) = 4 Then FieldNr = "Auth. Bediener: "
-                ' Fields above 4 have a meaning that depends on the type stored in q by field 1.
+                ' Fields above 4 have a meaning that depends on the type stored in TypeNr by field 1.
                 ' That is why field 1 has to be passed through this instance first.
                 If Val(FieldNr) > 4 Then
                     Dim e As New JournalDetailsEcrInfo
-                    e.Kasseninfo(q, FieldNr, Value)
+                    e.Kasseninfo(TypeNr, FieldNr, Value)
                 End If
 
                 ' The label is assigned after the type lookup, which needs the numeric record
