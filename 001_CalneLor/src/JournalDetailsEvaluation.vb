@@ -188,11 +188,11 @@ Public Class JournalDetailsEvaluation
                 ' not been seen through this instance, TypeNr holds the type of an earlier record, or 0
                 ' on a fresh instance.
                 If Val(FieldNr) = 20 Then
-                    Dim j As New JournalDetailsReceiptSubtype
+                    Dim JnlReceiptSubtype As New JournalDetailsReceiptSubtype
                     ' FieldNr is passed while it still holds the field code. The prefix is added
                     ' only after the call, so whatever text the call leaves in FieldNr ends up
                     ' behind "Untertyp: ".
-                    j.BonInfo(TypeNr, FieldNr, Value)
+                    JnlReceiptSubtype.BonInfo(TypeNr, FieldNr, Value)
                     FieldNr = "Untertyp: " & FieldNr
                 End If
 
@@ -244,8 +244,8 @@ Public Class JournalDetailsEvaluation
                     FieldNr = "Modifier: "
                     ' A new decoder instance is created for each call. No state carries over
                     ' between modifier fields.
-                    Dim x As New JournalDetailsModifier()
-                    Value = x.hexStringToModifierInfo(Value)
+                    Dim JnlModifier As New JournalDetailsModifier()
+                    Value = JnlModifier.hexStringToModifierInfo(Value)
                 End If
 
                 If Val(FieldNr) = 7 Then FieldNr = "Intern: "
@@ -415,8 +415,8 @@ Public Class JournalDetailsEvaluation
                 ' This runs for every field of record 18, including field 1 after it has been
                 ' relabelled. The helper receives the type stored in TypeNr together with the current
                 ' FieldNr and Value.
-                Dim m As New JournalDetailsInfoReceipt
-                m.InfoRecord1(TypeNr, FieldNr, Value)
+                Dim JnlInfoReceipt As New JournalDetailsInfoReceipt
+                JnlInfoReceipt.InfoRecord1(TypeNr, FieldNr, Value)
 
             Case 19, 74
                 If Val(RecordNr) = 19 Then RecordNr = "Preisänderung"
@@ -588,8 +588,8 @@ Public Class JournalDetailsEvaluation
                 ' this block, so its type lookup below still sees the numeric record code.
                 If (Val(RecordNr) = 92 Or Val(RecordNr) = 93) And Val(FieldNr) > 2 Then
                     RecordNr = "Kasseninfo"
-                    Dim e As New JournalDetailsEcrInfo
-                    e.Kasseninfo(TypeNr, FieldNr, Value)
+                    Dim JnlEcrInfo As New JournalDetailsEcrInfo
+                    JnlEcrInfo.Kasseninfo(TypeNr, FieldNr, Value)
                 End If
 
                 ' Field 1 carries the ECR info type. It is stored in TypeNr so that fields above 4 of
@@ -611,8 +611,8 @@ Public Class JournalDetailsEvaluation
                 ' Fields above 4 have a meaning that depends on the type stored in TypeNr by field 1.
                 ' That is why field 1 has to be passed through this instance first.
                 If Val(FieldNr) > 4 Then
-                    Dim e As New JournalDetailsEcrInfo
-                    e.Kasseninfo(TypeNr, FieldNr, Value)
+                    Dim JnlEcrInfo As New JournalDetailsEcrInfo
+                    JnlEcrInfo.Kasseninfo(TypeNr, FieldNr, Value)
                 End If
 
                 ' The label is assigned after the type lookup, which needs the numeric record
