@@ -96,12 +96,12 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
 
         Dim Set_JnlRecord As New Action(Of String, String)(
             Sub(Field As String, Value As String)
-                Dim FieldValue As Integer = CInt(CDbl(Field) - CDbl(RecordNo) * CDbl(1000))
+                Dim FieldNo As Integer = CInt(CDbl(Field) - CDbl(RecordNo) * CDbl(1000))
                 Dim CleanedValue As String = CleanJnlValue(Value)
 
                 ' Dictionary.Add throws if this field number is already buffered for the current
                 ' group.
-                DicJnlRecords.Add(FieldValue, CleanedValue)
+                DicJnlRecords.Add(FieldNo, CleanedValue)
             End Sub
         )
 
