@@ -96,7 +96,7 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
 
         Dim Set_JnlRecord As New Action(Of String, String)(
             Sub(Field As String, Value As String)
-                Dim FieldNo As Integer = CInt(CDbl(Field) - CDbl(RecordNo) * CDbl(1000))
+                Dim FieldNo As Integer = CInt(CDbl(Field) - CDbl(RecordNo) * 1000)
                 Dim CleanedValue As String = CleanJnlValue(Value)
 
                 ' Dictionary.Add throws if this field number is already buffered for the current
@@ -176,7 +176,7 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
         For Each JnlRecord In DicJnlRecords
             Last_RecordNo = LastRecordNo.ToString()
             Last_Field = JnlRecord.Key.ToString()
-            Last_Value = JnlRecord.Value.ToString()
+            Last_Value = JnlRecord.Value
 
             ' A new evaluation instance is created for each group.
             JnlDetailsEvaluation.Auswertung(Last_RecordNo, Last_Field, Last_Value)
