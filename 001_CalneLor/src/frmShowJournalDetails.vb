@@ -533,13 +533,13 @@ Public Class frmShowJournalDetails
         If myLongestRowValue > maxLenSource Then myLongestRowValue = maxLenSource
 
         'Build dokumentation into Document RichTextBox
-        Dim dRV As Object = Me.DataGridViewDetailsRaw.DataSource
+        Dim dtDetailsRaw As Object = Me.DataGridViewDetailsRaw.DataSource
         Dim i As Integer = -1
         Dim SourcedocRow As String = ""
-        For Each myRows As DataRow In dRV.Rows
+        For Each myRows As DataRow In dtDetailsRaw.Rows
             i += 1
 
-            'Schleife durch alle Zeilen in dRV und schreiben der Daten in die Texztbox
+            'Schleife durch alle Zeilen in dtDetailsRaw und schreiben der Daten in die Texztbox
             Dim myData As String = myRows("Data set").ToString
             Dim myRecord As Integer = Val(myRows("Record").ToString)
             Dim myField As Integer = Val(myRows("Field").ToString)
@@ -582,7 +582,7 @@ Public Class frmShowJournalDetails
 
         'Daten in der Documentation anzeigen...
         Me.RichTextBox2.Text = SourcedocRow
-        dRV = Nothing
+        dtDetailsRaw = Nothing
 
     End Sub
 
@@ -600,8 +600,8 @@ Public Class frmShowJournalDetails
         Dim dInfo As String = ""
 
         'Die Werte aus der Tabelle auslesen...
-        Dim dRV As Object = Me.DataGridViewDetails.DataSource
-        Dim tmpItem As DataRow = dRV.Rows(rowNo)
+        Dim dtDetails As Object = Me.DataGridViewDetails.DataSource
+        Dim tmpItem As DataRow = dtDetails.Rows(rowNo)
 
         Dim Record As String = tmpItem("Record").ToString
         Dim Field As String = tmpItem("Field").ToString
@@ -636,7 +636,7 @@ Public Class frmShowJournalDetails
 
             'Zusammenbauen der Zeileninformation
             dInfo = Record & vbTab & "|" & vbTab & Field & vbTab & "|" & vbTab & Value
-            dRV = Nothing
+            dtDetails = Nothing
         End If
         Return dInfo
     End Function
@@ -658,11 +658,11 @@ Public Class frmShowJournalDetails
         Dim myLenRecord As Integer = 0
         Dim myLenField As Integer = 0
         Dim myLenValue As Integer = 0
-        Dim dRV As Object = Me.DataGridViewDetails.DataSource
+        Dim dtDetails As Object = Me.DataGridViewDetails.DataSource
         ' Widths are measured on the details table. DBNull values turn into an empty string and
         ' count as length 0.
-        For Each myRows As DataRow In dRV.Rows
-            'Schleife durch alle Zeilen in dRV
+        For Each myRows As DataRow In dtDetails.Rows
+            'Schleife durch alle Zeilen in dtDetails
             myLenRecord = myRows("Record").ToString.Length
             If myLenRecord > myLongestTableValues.longestRecord Then
                 myLongestTableValues.longestRecord = myLenRecord
@@ -677,7 +677,7 @@ Public Class frmShowJournalDetails
                 myLongestTableValues.longestValue = myLenValue
             End If
         Next
-        dRV = Nothing
+        dtDetails = Nothing
 
         'Adjust longest to Maxlen
         If myLongestTableValues.longestRecord > maxLenRecord Then myLongestTableValues.longestRecord = maxLenRecord
@@ -692,10 +692,10 @@ Public Class frmShowJournalDetails
         'Längste Zeile in Details calculieren und CharCount ermitteln
         '---------------------------------------------------------------
         Dim textLen As Integer = 0
-        Dim dRV As Object = Me.DataGridViewDetailsRaw.DataSource
+        Dim dtDetailsRaw As Object = Me.DataGridViewDetailsRaw.DataSource
 
-        For Each myRows As DataRow In dRV.Rows
-            'Schleife durch alle Zeilen in dRV
+        For Each myRows As DataRow In dtDetailsRaw.Rows
+            'Schleife durch alle Zeilen in dtDetailsRaw
             Dim myData As String = myRows("Data set").ToString
             Dim myRecord As Integer = Val(myRows("Record").ToString)
             Dim myField As Integer = Val(myRows("Field").ToString)
@@ -711,7 +711,7 @@ Public Class frmShowJournalDetails
                 textLen = yLen
             End If
         Next
-        dRV = Nothing
+        dtDetailsRaw = Nothing
 
         Return textLen
     End Function
