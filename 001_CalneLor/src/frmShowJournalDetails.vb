@@ -285,17 +285,17 @@ Public Class frmShowJournalDetails
         End Select
     End Sub
 
-    Private Sub SelectDataGridCell(ByRef dataGridView As DataGridView, rowName As String, searchText As String)
+    Private Sub SelectDataGridCell(ByRef dataGridView As DataGridView, columnName As String, searchText As String)
         'Suchen des Feldes in der Spalte Name, und wenn gefunden setzen als CurrentCell
         With dataGridView
             For Each dataGridRow As DataGridViewRow In dataGridView.Rows
-                If dataGridRow.Cells(rowName).Value Is DBNull.Value Then
+                If dataGridRow.Cells(columnName).Value Is DBNull.Value Then
                     Continue For
                 End If
                 ' The first matching row wins and becomes current at column 0. Without a match,
                 ' the current cell stays unchanged. DBNull cells are skipped before the
                 ' comparison.
-                If dataGridRow.Cells(rowName).Value = searchText Then
+                If dataGridRow.Cells(columnName).Value = searchText Then
                     dataGridView.CurrentCell = dataGridView.Item(0, dataGridRow.Index)
                     Return
                 End If
