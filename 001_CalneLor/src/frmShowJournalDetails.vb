@@ -152,8 +152,7 @@ Public Class frmShowJournalDetails
         ' starts one.
         Dim olNameSpace As Outlook.NameSpace = olApplication.GetNamespace("MAPI")
         Dim sentbox As Outlook.MAPIFolder = olNameSpace.GetDefaultFolder(Outlook.OlDefaultFolders.olFolderSentMail)
-        Dim newMail As Outlook.MailItem = sentbox.Items.Add(Outlook.OlItemType.olMailItem)
-        EItem = newMail
+        EItem = sentbox.Items.Add(Outlook.OlItemType.olMailItem)
 
         'Set the subject
         EItem.Subject = "JIM - " & Me.Text
