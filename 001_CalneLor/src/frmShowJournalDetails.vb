@@ -274,8 +274,6 @@ Public Class frmShowJournalDetails
 
             Case Keys.F3
                 With Me.RichTextBox1
-                    Dim dummy As String = .SelectedText
-
                     'Suchen...
                     .Find(.SelectedText, .SelectionStart + 1, RichTextBoxFinds.None)     'Suchen
 
