@@ -518,8 +518,8 @@ Public Class frmShowJournalDetails
         'Maximallängen ermitteln...
         Dim maxLenSource As Double = Val(Me.ToolStripTxtMaxLenSource.Text)
 
-        Dim myLongestTableValues As New longestTableValues
-        Dim myLongestRowValue As New Integer
+        Dim myLongestTableValues As longestTableValues
+        Dim myLongestRowValue As Integer
 
         myLongestTableValues = GetLongestTableValues()
         ' Both widths are measured again on every call, so edits in the toolbar length boxes take
