@@ -702,10 +702,10 @@ Public Class frmShowJournalDetails
             ' The prefix here is always "10", so the measured width is one character more than a
             ' record-0 line needs, and both line forms fit.
             Dim SourceDocumentation As String = "10" & "," & myData & "," & myFieldNo & "," & myValue
-            Dim yLen As Integer = SourceDocumentation.Length
+            Dim lineLen As Integer = SourceDocumentation.Length
 
-            If yLen > textLen Then
-                textLen = yLen
+            If lineLen > textLen Then
+                textLen = lineLen
             End If
         Next
         dtDetailsRaw = Nothing
