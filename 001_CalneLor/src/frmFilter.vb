@@ -102,12 +102,12 @@ Public Class frmFilter
         ' A scratch RichTextBox builds coloured RTF in the editor's font. Assigning it to
         ' SelectedRtf replaces the current selection, or inserts at the caret, without recolouring
         ' the surrounding text.
-        Dim kx As New RichTextBox
-        kx.Font = RichTextBox1.Font
-        kx.ForeColor = Drawing.Color.DarkBlue
-        kx.Text = str
-        Dim rtf As String = kx.Rtf
-        kx.Dispose()
+        Dim rtbScratch As New RichTextBox
+        rtbScratch.Font = RichTextBox1.Font
+        rtbScratch.ForeColor = Drawing.Color.DarkBlue
+        rtbScratch.Text = str
+        Dim rtf As String = rtbScratch.Rtf
+        rtbScratch.Dispose()
         RichTextBox1.SelectedRtf = rtf
         RichTextBox1.ForeColor = Drawing.Color.Black
     End Sub
@@ -116,12 +116,12 @@ Public Class frmFilter
         ' Column names are wrapped in brackets so names containing spaces or special characters
         ' are valid in the DataColumn expression syntax.
         Dim str As String = "[" & e.ClickedItem.Text & "]"
-        Dim kx As New RichTextBox
-        kx.Font = RichTextBox1.Font
-        kx.ForeColor = Drawing.Color.DarkRed
-        kx.Text = str
-        Dim rtf As String = kx.Rtf
-        kx.Dispose()
+        Dim rtbScratch As New RichTextBox
+        rtbScratch.Font = RichTextBox1.Font
+        rtbScratch.ForeColor = Drawing.Color.DarkRed
+        rtbScratch.Text = str
+        Dim rtf As String = rtbScratch.Rtf
+        rtbScratch.Dispose()
         RichTextBox1.SelectedRtf = rtf
         RichTextBox1.ForeColor = Drawing.Color.Black
     End Sub
@@ -313,12 +313,12 @@ Public Class frmFilter
         If e.KeyChar = "'" Then
             Dim selStart As Integer = RichTextBox1.SelectionStart
 
-            Dim kx As New RichTextBox
-            kx.Font = RichTextBox1.Font
-            kx.ForeColor = Drawing.Color.DarkOliveGreen
-            kx.Text = "''"
-            Dim rtf As String = kx.Rtf
-            kx.Dispose()
+            Dim rtbScratch As New RichTextBox
+            rtbScratch.Font = RichTextBox1.Font
+            rtbScratch.ForeColor = Drawing.Color.DarkOliveGreen
+            rtbScratch.Text = "''"
+            Dim rtf As String = rtbScratch.Rtf
+            rtbScratch.Dispose()
             RichTextBox1.SelectedRtf = rtf
             RichTextBox1.SelectionStart = selStart + 1
             e.Handled = True
@@ -338,12 +338,12 @@ Public Class frmFilter
         If e.KeyCode = Keys.Enter Then
             Dim selStart As Integer = RichTextBox1.SelectionStart
 
-            Dim kx As New RichTextBox
-            kx.Font = RichTextBox1.Font
-            kx.ForeColor = Drawing.Color.Black
-            kx.Text = vbNewLine
-            Dim rtf As String = kx.Rtf
-            kx.Dispose()
+            Dim rtbScratch As New RichTextBox
+            rtbScratch.Font = RichTextBox1.Font
+            rtbScratch.ForeColor = Drawing.Color.Black
+            rtbScratch.Text = vbNewLine
+            Dim rtf As String = rtbScratch.Rtf
+            rtbScratch.Dispose()
             RichTextBox1.SelectedRtf = rtf
             RichTextBox1.SelectionStart = selStart + 1
             e.Handled = True
