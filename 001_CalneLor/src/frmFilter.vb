@@ -27,7 +27,7 @@ Public Class frmFilter
         ' The column menu is filled once at Load, so ViewCols must be assigned before the form is
         ' first shown.
         For Each str In m_ViewCols
-            Me.ToolStripColumn.DropDownItems.Add(str.ToString)
+            Me.ToolStripColumn.DropDownItems.Add(str)
 
         Next
         ' Width only takes effect on a ToolStrip item when AutoSize is off.
@@ -55,7 +55,7 @@ Public Class frmFilter
         Dim str1 As String
 
         For Each str1 In strExpression
-            Me.ToolStripExpression.DropDownItems.Add(str1.ToString)
+            Me.ToolStripExpression.DropDownItems.Add(str1)
 
         Next
         Me.ToolStripExpression.AutoSize = False
@@ -74,7 +74,7 @@ Public Class frmFilter
         Dim str2 As String
 
         For Each str2 In strOperator
-            Me.ToolStripOperator.DropDownItems.Add(str2.ToString)
+            Me.ToolStripOperator.DropDownItems.Add(str2)
 
         Next
         Me.ToolStripOperator.AutoSize = False
