@@ -46,7 +46,7 @@ Public Class frmColors
         My.Settings.Save()
     End Sub
     Sub LoadColors()
-        Dim iX As Integer = -1
+        Dim iRow As Integer = -1
         ' With fewer than two stored entries the defaults are used instead. Otherwise
         ' frmColorsColors is read by the same index as frmColorReceiptInfo, so both lists must
         ' have matching entries.
@@ -55,11 +55,11 @@ Public Class frmColors
         Else
             With DataGridView1
                 For Each sColor As String In My.Settings.frmColorReceiptInfo
-                    iX += 1
+                    iRow += 1
                     .Rows.Add()
-                    .Rows(iX).Cells(0).Value = sColor
-                    .Rows(iX).Cells(1).Style.BackColor = _
-                                        System.Drawing.ColorTranslator.FromHtml("#" & My.Settings.frmColorsColors.Item(iX))
+                    .Rows(iRow).Cells(0).Value = sColor
+                    .Rows(iRow).Cells(1).Style.BackColor = _
+                                        System.Drawing.ColorTranslator.FromHtml("#" & My.Settings.frmColorsColors.Item(iRow))
                 Next
             End With
         End If
@@ -72,14 +72,14 @@ Public Class frmColors
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick
-        Dim iX As Integer
+        Dim iRow As Integer
         ' The header cell (row -1) has no colour to change.
         If e.ColumnIndex = 1 And e.RowIndex > -1 Then
-            iX = e.RowIndex
+            iRow = e.RowIndex
             '==============================================================================================
             ' Color must set here also as "BackColor"
             '--------------------------------------------------------------------------------------------------
-            Dim iColor As Integer = ColorTranslator.ToWin32(DataGridView1.Rows(iX).Cells(1).Style.BackColor)
+            Dim iColor As Integer = ColorTranslator.ToWin32(DataGridView1.Rows(iRow).Cells(1).Style.BackColor)
             ' Load the current color to the first custom colors
             Dim iCustomColors() As Integer
             ' The array is changed and then assigned back through the property, so the dialog gets
@@ -88,7 +88,7 @@ Public Class frmColors
             iCustomColors(0) = iColor
             ColorDialog1.CustomColors = iCustomColors
             If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                DataGridView1.Rows(iX).Cells(1).Style.BackColor = ColorDialog1.Color
+                DataGridView1.Rows(iRow).Cells(1).Style.BackColor = ColorDialog1.Color
             Else
                 Exit Sub
             End If
@@ -98,7 +98,7 @@ Public Class frmColors
     Sub LoadDefaultColors()
         With DataGridView1
             .Rows.Clear()
-            For iX As Integer = 0 To 19
+            For iRow As Integer = 0 To 19
                 .Rows.Add(New Object() {""})
             Next
             .Rows(0).Cells(0).Value = "+++ H E A D E R +++"
@@ -191,7 +191,7 @@ Public Class frmColors
 
     Private Sub MenuLoadColorPalette_Click(sender As Object, e As EventArgs) Handles MenuLoadColorPalette.Click
         Dim oOpenFileDialog As New OpenFileDialog
-        Dim iX As Integer
+        Dim iRow As Integer
         Dim oXml As XML_Functions
 
         oOpenFileDialog.Filter = "JIM-Color File (*.jcf)|*.jcf"
@@ -200,16 +200,16 @@ Public Class frmColors
         If oOpenFileDialog.ShowDialog() = DialogResult.OK Then
             oXml = New XML_Functions
             oXml.LoadXmlFile(oOpenFileDialog.FileName)
-            iX = -1
+            iRow = -1
             With DataGridView1
-                ' Replaces the whole palette. iX tracks the index of the row just added.
+                ' Replaces the whole palette. iRow tracks the index of the row just added.
                 .Rows.Clear()
                 For Each rx As DataRow In oXml.TableData.Rows
-                    iX += 1
+                    iRow += 1
                     .Rows.Add()
-                    .Rows(iX).Cells(0).Value = rx(0).ToString
+                    .Rows(iRow).Cells(0).Value = rx(0).ToString
                     ' Expects the same hex format without "#" that GetBackColorFromCell writes.
-                    .Rows(iX).Cells(1).Style.BackColor = System.Drawing.ColorTranslator.FromHtml("#" & rx(1).ToString)
+                    .Rows(iRow).Cells(1).Style.BackColor = System.Drawing.ColorTranslator.FromHtml("#" & rx(1).ToString)
                 Next
             End With
         End If
