@@ -54,10 +54,10 @@ Public Class frmColors
             Call LoadDefaultColors()
         Else
             With DataGridView1
-                For Each sColor As String In My.Settings.frmColorReceiptInfo
+                For Each sReceiptInfo As String In My.Settings.frmColorReceiptInfo
                     iRow += 1
                     .Rows.Add()
-                    .Rows(iRow).Cells(0).Value = sColor
+                    .Rows(iRow).Cells(0).Value = sReceiptInfo
                     .Rows(iRow).Cells(1).Style.BackColor = _
                                         System.Drawing.ColorTranslator.FromHtml("#" & My.Settings.frmColorsColors.Item(iRow))
                 Next
