@@ -147,10 +147,9 @@ Public Class frmColors
     End Sub
 
     Private Function GetBackColorFromCell(ByVal Cell As Object) As String
-        Dim sText As String = String.Format("{0:X2}{1:X2}{2:X2}", Cell.Style.BackColor.R, _
-                                                                  Cell.Style.BackColor.G, _
-                                                                  Cell.Style.BackColor.B)
-        Return sText
+        Return String.Format("{0:X2}{1:X2}{2:X2}", Cell.Style.BackColor.R, _
+                                                   Cell.Style.BackColor.G, _
+                                                   Cell.Style.BackColor.B)
     End Function
 
     Private Sub MenuLoadDefaultColors_Click(sender As Object, e As EventArgs) Handles MenuLoadDefaultColors.Click
