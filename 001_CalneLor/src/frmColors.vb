@@ -182,7 +182,7 @@ Public Class frmColors
 
                 End If
             Next
-            sFileName = CStr(oSaveFileDialog.FileName)
+            sFileName = oSaveFileDialog.FileName
             oXml = New XML_Functions
             oXml.SaveXmlFile(sFileName, oTableData)
         End If
