@@ -704,7 +704,7 @@ Public Class frmMain
         ' ColNumber and ColName are zero-based column indexes into the loaded form; form 316 takes
         ' its name from column 2. When LoadForm returns False, no file is written and any earlier
         ' XML file stays as it was.
-        Dim mmyExportTableList = Sub(FormNo As Integer, TableName As String, ColNumber As Integer, ColName As Integer, FileName As String)
+        Dim myExportTableToXml = Sub(FormNo As Integer, TableName As String, ColNumber As Integer, ColName As Integer, FileName As String)
                                      If actVppWrapper.LoadForm(FormNo, 1, 1, 0) = True Then
                                          Dim KeyInfoTable As DataTable = actVppWrapper.FormData
                                          Dim KeyInfoTableXML As New DataTable
@@ -728,22 +728,22 @@ Public Class frmMain
                                  End Sub
 
         '*** Tabellenbezeichnungen Form 76 ***
-        mmyExportTableList.Invoke(76, "Table info (Form No. 76)", 0, 1, "EcrInfoTables.xml")
+        myExportTableToXml.Invoke(76, "Table info (Form No. 76)", 0, 1, "EcrInfoTables.xml")
 
         '*** Numerische Bezeichnungen Form 216 ***
-        mmyExportTableList.Invoke(216, "Reports Numeric (Form No. 216)", 0, 1, "EcrInfoReports.xml")
+        myExportTableToXml.Invoke(216, "Reports Numeric (Form No. 216)", 0, 1, "EcrInfoReports.xml")
 
         '*** Numerische Bezeichnungen Form 217 ***
-        mmyExportTableList.Invoke(217, "Programming Numeric (Form No. 217)", 0, 1, "EcrInfoProgramming.xml")
+        myExportTableToXml.Invoke(217, "Programming Numeric (Form No. 217)", 0, 1, "EcrInfoProgramming.xml")
 
         '*** Bezeichnungen Tastenfunktionen Form 218 ***
-        mmyExportTableList.Invoke(218, "Key Functions (Form No. 218)", 0, 1, "EcrInfoKeyFunctions.xml")
+        myExportTableToXml.Invoke(218, "Key Functions (Form No. 218)", 0, 1, "EcrInfoKeyFunctions.xml")
 
         '*** Fehlermeldungen Form 310 ***
-        mmyExportTableList.Invoke(310, "Info Error messages (Form No. 310)", 0, 1, "EcrInfoGeneralError.xml")
+        myExportTableToXml.Invoke(310, "Info Error messages (Form No. 310)", 0, 1, "EcrInfoGeneralError.xml")
 
         '*** Fehlermeldungen Form 316 ***
-        mmyExportTableList.Invoke(316, "Info Registration Error (Form No. 316)", 0, 2, "EcrInfoRegistrationError.xml")
+        myExportTableToXml.Invoke(316, "Info Registration Error (Form No. 316)", 0, 2, "EcrInfoRegistrationError.xml")
 
 
     End Sub
