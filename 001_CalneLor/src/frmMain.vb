@@ -470,9 +470,9 @@ Public Class frmMain
         ' The handler is attached before the thread starts, so an early result is not missed.
         AddHandler updateInfo.FrmMainShowUpdateInfo, AddressOf ShowUpdateInfo
 
-        Dim myUiThread As New System.Threading.Thread(AddressOf updateInfo.GetUpdateInfo)
+        Dim myUpdateThread As New System.Threading.Thread(AddressOf updateInfo.GetUpdateInfo)
 
-        myUiThread.Start()
+        myUpdateThread.Start()
 
         '*** Check License and Import ***
         Dim isValid As Boolean = CheckLicenseValid()
