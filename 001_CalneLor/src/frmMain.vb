@@ -171,9 +171,7 @@ Public Class frmMain
 
         Dim actXML As New XML_Functions
 
-        Dim neueDatei As New MsgUpdateFileStructure
-
-        neueDatei = actXML.ReadUpdateFile("D:\Testbanane.xml")
+        Dim neueDatei As MsgUpdateFileStructure = actXML.ReadUpdateFile("D:\Testbanane.xml")
 
 
         MsgBox("Fettig!")
