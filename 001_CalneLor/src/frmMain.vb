@@ -477,7 +477,7 @@ Public Class frmMain
 
         If isValid = False Then Exit Sub
 
-        Dim args As String() = Environment.GetCommandLineArgs().ToArray()
+        Dim args As String() = Environment.GetCommandLineArgs()
 
         ' args(0) is the program path, so this needs at least one real argument. Only args(1) is
         ' imported; further arguments are ignored.
