@@ -15,9 +15,7 @@ Public Class frmWorksheet
     Private Sub frmWorksheet_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' An empty pad closes without asking, whatever the flag says.
         If (RichTextBox1.TextLength > 0 And Not m_rTextSaved) Then
-            ' OKCancel (1) Or AbortRetryIgnore (2) gives 3, the Yes/No/Cancel button set, so the
-            ' cases test Yes, No and Cancel.
-            Select Case MsgBox("Do you want to save the changes?", vbQuestion Or vbOKCancel Or vbAbortRetryIgnore)
+            Select Case MsgBox("Do you want to save the changes?", vbQuestion Or vbYesNoCancel)
                 Case MsgBoxResult.Yes
                     ' Cancelling the save dialog keeps the pad open.
                     If Not SaveWorksheet() Then
