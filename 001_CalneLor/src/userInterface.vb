@@ -304,12 +304,12 @@ Public Class userInterface
                     Dim iOrign As Integer = 1
                     Dim iTarget As Integer = 2
 
-                    Dim x As Object = wks.ListObjects
+                    Dim objListObjects As Object = wks.ListObjects
                     ' appL.Range and appL.Cells resolve against the active sheet, which is the
                     ' first sheet of the workbook just added. The range covers the header plus
                     ' all data rows: 3 rows and 4 columns give A1:D4. The first argument 1 is
                     ' the source type for an existing range.
-                    With x.Add(iOrign, appL.Range(appL.Cells(1, 1), appL.Cells(RowCount + 1, ColCount)), , )
+                    With objListObjects.Add(iOrign, appL.Range(appL.Cells(1, 1), appL.Cells(RowCount + 1, ColCount)), , )
                         .Name = default_table
                     End With
                     ' The style is set after naming because the table is found again by
@@ -624,11 +624,11 @@ Public Class userInterface
                     'Formatieren der Daten als Tabelle
                     Dim iOrign As Integer = 1
                     Dim iTarget As Integer = 2
-                    Dim x As Object = wks.ListObjects
+                    Dim objListObjects As Object = wks.ListObjects
                     Dim objTable As Object
                     ' Same range rule as the DataTable export: header plus RowCount rows, e.g.
                     ' A1:D4 for 3 rows and 4 columns.
-                    objTable = x.Add(iOrign, appL.Range(appL.Cells(1, 1), appL.Cells(RowCount + 1, ColCount)), , )
+                    objTable = objListObjects.Add(iOrign, appL.Range(appL.Cells(1, 1), appL.Cells(RowCount + 1, ColCount)), , )
                     objTable.Name = default_table
                     wks.ListObjects(default_table).TableStyle = ExportTableStyle.ToString
 
