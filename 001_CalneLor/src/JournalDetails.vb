@@ -16,7 +16,7 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
     ''' </summary>
     Private DataTypes As New List(Of String)
 
-    Public ReadOnly t As New DataTable()
+    Public ReadOnly JournalDetailsEvaluated As New DataTable()
     Public ReadOnly JournalDetailsRaw As New DataTable()
 
     Sub New()
@@ -49,7 +49,7 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
             .Columns.Add("Value", GetType(String))
         End With
 
-        With t
+        With JournalDetailsEvaluated
             .Columns.Add("Index", GetType(Int32))
             .Columns.Add("Data set", GetType(String))
             .Columns.Add("Record", GetType(String))
@@ -168,7 +168,7 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
             If .Rows.Count > 0 Then .Rows.Add(.Rows.Count + 1, "", "", "", "")
         End With
 
-        With t
+        With JournalDetailsEvaluated
             If .Rows.Count > 0 Then .Rows.Add(.Rows.Count + 1, "", "", "", "")
         End With
 
@@ -185,7 +185,7 @@ Public Class JournalDetails 'Class for handling Journal-Details-Data
                 .Rows.Add(.Rows.Count + 1, LastRunningNo, LastRecordNo, JnlRecord.Key, JnlRecord.Value)
             End With
 
-            With t
+            With JournalDetailsEvaluated
                 .Rows.Add(.Rows.Count + 1, LastRunningNo, Last_RecordNo, Last_Field, Last_Value)
             End With
         Next

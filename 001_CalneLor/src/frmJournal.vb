@@ -124,7 +124,7 @@ Public Class frmJournal
             MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
         Dim frm As New frmShowJournalDetails
-        frm.DataGridViewDetails.DataSource = Details.t
+        frm.DataGridViewDetails.DataSource = Details.JournalDetailsEvaluated
         frm.DataGridViewDetailsRaw.DataSource = Details.JournalDetailsRaw
         frm.RichTextBox1.Text = SourceText
         frm.FileName = m_FileName

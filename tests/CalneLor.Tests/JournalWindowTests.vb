@@ -125,7 +125,7 @@ Public Class JournalWindowTests
         details.HandleLastJnlRecords()
 
         Assert.Equal({"Typ: Report|8", "Ergebnis: Druck abgebrochen|1", "", "Daten:|Frau Müller, Nord"},
-                     details.t.Rows.Cast(Of DataRow).Select(Function(r) If(r("Field").ToString = "", "", r("Field") & "|" & r("Value"))))
+                     details.JournalDetailsEvaluated.Rows.Cast(Of DataRow).Select(Function(r) If(r("Field").ToString = "", "", r("Field") & "|" & r("Value"))))
     End Sub
 
     <Fact>
