@@ -35,7 +35,7 @@ Public Class frmOpenDump
 
     Public Sub New(ByVal DumpFileName As String)
 
-        Dim retBoolWrapper As Boolean
+        Dim isDumpLoaded As Boolean
         Dim MyVppStatus As String
 
         ' Dieser Aufruf ist für den Designer erforderlich.
@@ -56,11 +56,11 @@ Public Class frmOpenDump
             PlayElevatorMusic()
         End If
 
-        retBoolWrapper = True
-        retBoolWrapper = MyVpp.LoadDump(DumpFileName)
+        isDumpLoaded = True
+        isDumpLoaded = MyVpp.LoadDump(DumpFileName)
 
         ' Both branches reset the cursor and stop the music started above.
-        If retBoolWrapper = False Then
+        If isDumpLoaded = False Then
             frmMain.Cursor = Cursors.Default
             StopElevatorMusic()
             MsgBox(MyVpp.StatusText, MsgBoxStyle.Exclamation)
@@ -79,19 +79,19 @@ Public Class frmOpenDump
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim retBoolWrapper As Boolean
+        Dim isExported As Boolean
         Dim tmpFileName As String
         tmpFileName = ""
-        retBoolWrapper = True
+        isExported = True
         frmMain.Cursor = Cursors.WaitCursor
         tmpFileName = GetTempFileName()
-        retBoolWrapper = MyVpp.ExportJournalTable(VppWrapper.TableName.tblJournal, tmpFileName)
+        isExported = MyVpp.ExportJournalTable(VppWrapper.TableName.tblJournal, tmpFileName)
         ' The header is written after the export because it is put in front of the exported text.
         If My.Settings.frmOptionsCreateHeaderInExportFile Then
             WriteHeaderToExportFile(tmpFileName, "Dump-Export Journal")
         End If
         frmMain.Cursor = Cursors.Default
-        If retBoolWrapper = True Then
+        If isExported = True Then
             m_ExportFileName = tmpFileName
         Else
             ' An empty name tells the caller the export failed.
@@ -101,18 +101,18 @@ Public Class frmOpenDump
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim retBoolWrapper As Boolean
+        Dim isExported As Boolean
         Dim tmpFileName As String
         tmpFileName = ""
-        retBoolWrapper = True
+        isExported = True
         frmMain.Cursor = Cursors.WaitCursor
         tmpFileName = GetTempFileName()
-        retBoolWrapper = MyVpp.ExportJournalTable(VppWrapper.TableName.tblJournalInNet, tmpFileName)
+        isExported = MyVpp.ExportJournalTable(VppWrapper.TableName.tblJournalInNet, tmpFileName)
         If My.Settings.frmOptionsCreateHeaderInExportFile Then
             WriteHeaderToExportFile(tmpFileName, "Dump-Export Journal in Net")
         End If
         frmMain.Cursor = Cursors.Default
-        If retBoolWrapper = True Then
+        If isExported = True Then
             m_ExportFileName = tmpFileName
         Else
             m_ExportFileName = ""
@@ -121,18 +121,18 @@ Public Class frmOpenDump
     End Sub
 
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
-        Dim retBoolWrapper As Boolean
+        Dim isExported As Boolean
         Dim tmpFileName As String
         tmpFileName = ""
-        retBoolWrapper = True
+        isExported = True
         frmMain.Cursor = Cursors.WaitCursor
         tmpFileName = GetTempFileName()
-        retBoolWrapper = MyVpp.ExportJournalTable(VppWrapper.TableName.tblEventJournal, tmpFileName)
+        isExported = MyVpp.ExportJournalTable(VppWrapper.TableName.tblEventJournal, tmpFileName)
         If My.Settings.frmOptionsCreateHeaderInExportFile Then
             WriteHeaderToExportFile(tmpFileName, "Dump-Export Event Journal")
         End If
         frmMain.Cursor = Cursors.Default
-        If retBoolWrapper = True Then
+        If isExported = True Then
             m_ExportFileName = tmpFileName
         Else
             m_ExportFileName = ""
