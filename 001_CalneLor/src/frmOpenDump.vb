@@ -56,7 +56,6 @@ Public Class frmOpenDump
             PlayElevatorMusic()
         End If
 
-        isDumpLoaded = True
         isDumpLoaded = MyVpp.LoadDump(DumpFileName)
 
         ' Both branches reset the cursor and stop the music started above.
