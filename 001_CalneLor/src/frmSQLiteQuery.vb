@@ -99,8 +99,8 @@ Public Class frmSQLiteQuery
     End Sub
 
     Private Sub frmSQLiteQuery_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
-        ' Chr(27) is Escape. KeyPreview lets the form see it even while the text box has focus.
-        If e.KeyChar = Chr(27) Then
+        ' KeyPreview lets the form see Escape even while the text box has focus.
+        If e.KeyChar = Chr(Keys.Escape) Then
             Me.Close()
             e.Handled = True
         End If

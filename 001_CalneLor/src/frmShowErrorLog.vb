@@ -91,9 +91,9 @@ Public Class frmShowErrorLog
     End Sub
 
     Private Sub frmShowErrorLog_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
-        ' ChrW(27) is Escape; KeyPreview is set in the designer, so the form gets the key before
-        ' the focused RichTextBox.
-        If e.KeyChar = ChrW(27) Then
+        ' KeyPreview is set in the designer, so the form gets Escape before the focused
+        ' RichTextBox.
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
             e.Handled = True
         End If
