@@ -15,7 +15,7 @@ Public Class frmOptions
         SaveSettings()
         If windowdatagridWiewSettingsChanged = True Then
             For Each MDIChildForms As Form In Application.OpenForms
-                If MDIChildForms.Name.ToString = "frmJournal" Then
+                If MDIChildForms.Name = "frmJournal" Then
                     ' Only direct children of the journal form are searched, and the type test is
                     ' exact. A grid inside a panel, or a subclass of DataGridView, is skipped.
                     For Each myDatagridView As Control In MDIChildForms.Controls
@@ -97,13 +97,13 @@ Public Class frmOptions
         Dim objData As New JournalData
         chkBoxVisibleColumns.Items.Clear()
         For Each column As String In objData.ViewCols
-            chkBoxVisibleColumns.Items.Add(column.ToString)
+            chkBoxVisibleColumns.Items.Add(column)
         Next
         ' A saved list with zero or one entry counts as unset, so all columns come back checked. A
         ' choice of exactly one visible column is therefore not restored.
         If My.Settings.frmOptionsVisibleColumns.Count < 2 Then
             For i As Integer = 0 To objData.ViewCols.Count - 1
-                chkBoxVisibleColumns.SetItemChecked(Val(i), True)
+                chkBoxVisibleColumns.SetItemChecked(i, True)
             Next
         Else
             For Each index As String In My.Settings.frmOptionsVisibleColumns
