@@ -107,9 +107,9 @@ Public Class XML_Functions
 
                         ' Val gives 0 for non-numeric text. A missing attribute throws, and
                         ' the load returns False.
-                        Dim RowsCount As Integer = Val(b.Attribute("RowsCount").Value.ToString)
-                        Dim ColsCount As Integer = Val(b.Attribute("ColsCount").Value.ToString)
-                        m_TableData.TableName = b.Attribute("TableName").Value.ToString
+                        Dim RowsCount As Integer = Val(b.Attribute("RowsCount").Value)
+                        Dim ColsCount As Integer = Val(b.Attribute("ColsCount").Value)
+                        m_TableData.TableName = b.Attribute("TableName").Value
 
                         ' Rows are created up front. If the file holds more row elements than
                         ' RowsCount, indexing past the end throws, and the load returns False
@@ -132,7 +132,7 @@ Public Class XML_Functions
                                 End If
                                 ' Columns added by name alone are of type String, so every
                                 ' loaded value is text.
-                                TableData.Rows.Item(rowCount).Item(colCount) = d.Value.ToString                         'Werte in die Tablle speichern
+                                TableData.Rows.Item(rowCount).Item(colCount) = d.Value                                  'Werte in die Tablle speichern
                             Next
                         Next
                     End If
@@ -226,16 +226,16 @@ Public Class XML_Functions
                             ' A missing attribute or unparsable text throws here and discards
                             ' the whole list. Convert.ToBoolean accepts the "True" and "False"
                             ' written by Boolean.ToString.
-                            strValues = d.Attribute("Width").Value.ToString
+                            strValues = d.Attribute("Width").Value
                             p.Width = Convert.ToInt32(strValues)
 
-                            strValues = d.Attribute("Visible").Value.ToString
+                            strValues = d.Attribute("Visible").Value
                             p.Visible = Convert.ToBoolean(strValues)
 
-                            strValues = d.Attribute("DisplayIndex").Value.ToString
+                            strValues = d.Attribute("DisplayIndex").Value
                             p.DisplayIndex = Convert.ToInt32(strValues)
 
-                            strValues = d.Attribute("Frozen").Value.ToString
+                            strValues = d.Attribute("Frozen").Value
                             p.Frozen = Convert.ToBoolean(strValues)
 
                             Properties.Add(p)
