@@ -54,8 +54,7 @@ Public Class frmSQLiteQuery
     Private Sub MenuBtnExecute_Click(sender As Object, e As EventArgs) Handles MenuBtnExecute.Click
         If RichTextBox1.Text = "" Then Exit Sub
         Dim SQLite As New SQLite_Functions
-        Dim Table As New DataTable
-        Table = SQLite.ReadTable(RichTextBox1.Text)
+        Dim Table As DataTable = SQLite.ReadTable(RichTextBox1.Text)
         Dim frm As New frmReport
         frm.MdiParent = frmMain
         frm.Text = "SQLite Query"
