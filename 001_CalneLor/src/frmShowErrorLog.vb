@@ -204,7 +204,7 @@ Public Class frmShowErrorLog
 
         Try
             ' Pass the JSON to our wrapper
-            Dim returned As String = clnt.UploadString(String.Format("{0}", url), jsonMsg)
+            clnt.UploadString(url, jsonMsg)
 
             My.Settings.frmShowErrorLogLastErrorMsgPostetd = True
             My.Settings.Save()
@@ -336,7 +336,7 @@ Public Class frmShowErrorLog
 
         Try
             ' Pass the JSON to our wrapper
-            Dim returned As String = clnt.UploadString(String.Format("{0}", url), jsonMsg)
+            clnt.UploadString(url, jsonMsg)
 
             ' Marks this error text as posted; Load clears the flag only when a different text
             ' arrives.
