@@ -46,8 +46,8 @@ Public Class XML_Functions
         ' File layout: root JIM with Version 1.0, a TableData child with TableName, RowsCount
         ' and ColsCount, and one row element per data row holding one attribute per column.
         ' LoadXmlFile reads this shape.
-        Dim path As New XElement("JIM", "")
-        path.Add(New XAttribute("Version", "1.0"))
+        Dim xmlRoot As New XElement("JIM", "")
+        xmlRoot.Add(New XAttribute("Version", "1.0"))
         Dim tab As New XElement("TableData", "")
         tab.Add(New XAttribute("TableName", Table.TableName))
 
@@ -72,8 +72,8 @@ Public Class XML_Functions
         ' LoadXmlFile uses RowsCount to create the rows before it fills them.
         tab.Add(New XAttribute("RowsCount", Table.Rows.Count.ToString))
         tab.Add(New XAttribute("ColsCount", Table.Columns.Count.ToString))
-        path.Add(New XElement(tab))
-        xmlDoc.Add(New XElement(path))
+        xmlRoot.Add(New XElement(tab))
+        xmlDoc.Add(New XElement(xmlRoot))
 
         'Fehler abfangen!
         Try
@@ -165,8 +165,8 @@ Public Class XML_Functions
 
         Dim xmlDoc As New XDocument
 
-        Dim path As New XElement("JIM", "")
-        path.Add(New XAttribute("Version", "1.0"))
+        Dim xmlRoot As New XElement("JIM", "")
+        xmlRoot.Add(New XAttribute("Version", "1.0"))
 
         Dim tab As New XElement("ColumnProperties", "")
 
@@ -184,8 +184,8 @@ Public Class XML_Functions
             col.Add(New XAttribute("Frozen", p.Frozen.ToString))
             tab.Add(col)
         Next
-        path.Add(New XElement(tab))
-        xmlDoc.Add(New XElement(path))
+        xmlRoot.Add(New XElement(tab))
+        xmlDoc.Add(New XElement(xmlRoot))
 
         'Fehler abfangen!
         Try
