@@ -9,11 +9,6 @@ Public Class XML_JournalInfo
 #Region "Save-Routines"
     Public Function SaveXmlFile(ByVal FileName As String) As Boolean
 
-        ' definitions
-        Dim RecSetting As Integer       ' file content
-        Dim FieldSetting As Integer     ' file content
-        Dim kvs As String = ""          ' single summary string
-
         ' create XML file
         Dim doc As New XDocument
         Dim element As New XElement("JIM", "")
